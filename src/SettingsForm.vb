@@ -1,0 +1,1035 @@
+''' <summary>
+''' Settings dialog. Load copies My.Settings into the controls and OK copies them back through
+''' SetAllConf. Import and export move the same values through a "*.am" text file.
+''' </summary>
+Public Class SettingsForm
+
+    'インポートした設定ファイルの内容
+    Dim temp As String = ""
+
+    ''*****************************************************************
+    '' フォームのロード
+    ''*****************************************************************
+    Private Sub SubForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        TextBox1.Text = My.Settings.amazonID
+        ComboBox1.Text = My.Settings.disColor
+        ComboBox2.Text = My.Settings.noImage_URL
+        ' Loaded after ComboBox2.Text for the same reason: selecting a listed image name
+        ' overwrites these boxes with its preset size.
+        TextBox18.Text = My.Settings.noImage_width
+        TextBox19.Text = My.Settings.noImage_height
+        TextBox4.Text = My.Settings.sizeForm1.Width
+        TextBox5.Text = My.Settings.sizeForm1.Height
+        TextBox2.Text = My.Settings.SearchBrowserPath
+        TextBox3.Text = My.Settings.BrowserPath
+        TextBox6.Text = My.Settings.awsAccesskey
+        TextBox7.Text = My.Settings.awsSecretkey
+        TextBox8.Text = My.Settings.imageEnd
+
+        '商品検索で開くブラウザ
+
+        If My.Settings.SearchBrowser = "am" Then
+            ' These literals must match the ComboBox4 items in the designer exactly. Load,
+            ' SetAllConf and the import convert between them and the stored codes "am", "user" and
+            ' "default" by text.
+            ComboBox4.Text = "アマザー用ブラウザ"
+        ElseIf My.Settings.SearchBrowser = "user" Then
+            ComboBox4.Text = "指定するブラウザ"
+        Else
+            ComboBox4.Text = "標準のブラウザ"
+        End If
+
+        'プレビューブラウザ
+        If My.Settings.Browser = "user" Then
+            ComboBox8.Text = "指定するブラウザ"
+        Else
+            ComboBox8.Text = "標準のブラウザ"
+        End If
+
+        ' Stored codes: URLType 0 is the simple URL and any other value the generated one.
+        ' YenPercent 1 adds units and anything else omits them. stock 1 shows stock status and
+        ' anything else the ship time.
+        If My.Settings.URLType = 0 Then
+            ComboBox5.Text = "シンプルなURL"
+        Else
+            ComboBox5.Text = "Amazonが生成するURL"
+        End If
+
+        If My.Settings.YenPercent = 1 Then
+            ComboBox6.Text = "単位を付ける"
+        Else
+            ComboBox6.Text = "単位を付けない"
+        End If
+
+        If My.Settings.stock = 1 Then
+            ComboBox7.Text = "在庫状況"
+        Else
+            ComboBox7.Text = "発送可能時期（従来の表記）"
+        End If
+
+        CheckBox1.Checked = My.Settings.check1
+        CheckBox2.Checked = My.Settings.check2
+        CheckBox3.Checked = My.Settings.check3
+        CheckBox4.Checked = My.Settings.afterCopy
+        CheckBox5.Checked = My.Settings.copyDialogue
+        CheckBox6.Checked = My.Settings.disS
+
+        If My.Settings.disFC = True Then
+            CheckBox7.Checked = True
+        Else
+            CheckBox7.Checked = False
+            ' Unchecked is the designer default, so assigning False raises no CheckedChanged; the
+            ' dependent controls have to be disabled here.
+            ComboBox1.Enabled = False
+            Label3.Enabled = False
+        End If
+
+        CheckBox8.Checked = My.Settings.creditBRCheck
+
+        If My.Settings.noImage = True Then
+            CheckBox9.Checked = True
+        Else
+            CheckBox9.Checked = False
+            ' Same reason as above. ComboBox2 is already disabled in the designer.
+            Label8.Enabled = False
+            Label12.Enabled = False
+            Label16.Enabled = False
+            TextBox18.Enabled = False
+            TextBox19.Enabled = False
+        End If
+        CheckBox10.Checked = My.Settings.miniCheck
+        CheckBox11.Checked = My.Settings.afterTag
+        CheckBox12.Checked = My.Settings.Format
+        CheckBox13.Checked = My.Settings.alwaysDrop
+        CheckBox14.Checked = My.Settings.imageConfig
+
+        ' Only loadSize 1 leaves the size boxes editable; 2 (minimise) and every other value, 0
+        ' included, disable them.
+        If My.Settings.loadSize = 1 Then
+            ComboBox9.Text = "指定する"
+        ElseIf My.Settings.loadSize = 2 Then
+            ComboBox9.Text = "最小化"
+            TextBox4.Enabled = False
+            TextBox5.Enabled = False
+            Label14.Enabled = False
+            Label18.Enabled = False
+            Button6.Enabled = False
+            Button7.Enabled = False
+        Else
+            ComboBox9.Text = "指定しない"
+            TextBox4.Enabled = False
+            TextBox5.Enabled = False
+            Label14.Enabled = False
+            Label18.Enabled = False
+            Button6.Enabled = False
+            Button7.Enabled = False
+        End If
+
+        ComboBox1.Text = My.Settings.disColor
+        ' Cleared while this dialog is open and set back to True in FormClosed, whatever it was
+        ' before.
+        FormDrop.TopMost = False
+
+
+    End Sub
+
+    ''*****************************************************************
+    '' チェックボックスの状態を確認して他の操作の可不可を設定
+    ''*****************************************************************
+
+    'font色指定の有効/無効を切り替える
+    Private Sub CheckBox7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
+
+        If CheckBox7.Checked = True Then
+            ComboBox1.Enabled = True
+            Label3.Enabled = True
+
+        Else
+            ComboBox1.Enabled = False
+            Label3.Enabled = False
+
+        End If
+    End Sub
+
+    '指定した画像の場合にコンボボックスを有効化する
+    Private Sub CheckBox9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
+        If CheckBox9.Checked = True Then
+            ComboBox2.Enabled = True
+            Label8.Enabled = True
+            Label12.Enabled = True
+            Label16.Enabled = True
+            TextBox18.Enabled = True
+            TextBox19.Enabled = True
+        Else
+            ComboBox2.Enabled = False
+            Label8.Enabled = False
+            Label12.Enabled = False
+            Label16.Enabled = False
+            TextBox18.Enabled = False
+            TextBox19.Enabled = False
+        End If
+    End Sub
+
+    '画像URLのアンダーバー以下の指定を有効化
+    Private Sub CheckBox14_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox14.CheckedChanged
+        If CheckBox14.Checked = True Then
+            TextBox8.Enabled = True
+            Label29.Enabled = True
+        Else
+            TextBox8.Enabled = False
+            Label29.Enabled = False
+        End If
+    End Sub
+
+    '起動時のサイズが指定可の場合サイズ変更を有効化
+    Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox9.SelectedIndexChanged
+        If ComboBox9.Text = "指定する" Then
+            TextBox4.Enabled = True
+            TextBox5.Enabled = True
+            Label14.Enabled = True
+            Label18.Enabled = True
+            Button6.Enabled = True
+            Button7.Enabled = True
+        Else
+            TextBox4.Enabled = False
+            TextBox5.Enabled = False
+            Label14.Enabled = False
+            Label18.Enabled = False
+            Button6.Enabled = False
+            Button7.Enabled = False
+
+        End If
+    End Sub
+
+    '商品検索で開くブラウザの種類
+    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
+        If ComboBox4.Text = "指定するブラウザ" Then
+            TextBox2.Enabled = True
+            Button8.Enabled = True
+        Else
+            TextBox2.Enabled = False
+            Button8.Enabled = False
+        End If
+    End Sub
+    Private Sub ComboBox8_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox8.SelectedIndexChanged
+        If ComboBox8.Text = "指定するブラウザ" Then
+            TextBox3.Enabled = True
+            Button9.Enabled = True
+        Else
+            TextBox3.Enabled = False
+            Button9.Enabled = False
+        End If
+    End Sub
+
+    ''*****************************************************************
+    '' コンボボックスで選択された画像サイズをテキストボックスに反映
+    ''*****************************************************************
+    Private Sub ComboBox2_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedValueChanged
+        ' Preset sizes: s is 50x80, m is 100x160, l is 350x560. A typed name not in the list
+        ' leaves the boxes unchanged.
+        Select Case ComboBox2.Text
+            Case "noimage_s.gif"
+                TextBox18.Text = "50"
+                TextBox19.Text = "80"
+            Case "noimage_m.gif"
+                TextBox18.Text = "100"
+                TextBox19.Text = "160"
+            Case "noimage_l.gif"
+                TextBox18.Text = "350"
+                TextBox19.Text = "560"
+        End Select
+
+    End Sub
+
+    '' デフォルトサイズに戻す
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        ' Same 585x555 as the designer text and the import fallback.
+        TextBox4.Text = "585"
+        TextBox5.Text = "555"
+
+    End Sub
+
+    '' 現在のサイズを適用
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        ' The main window's outer Width and Height, border included.
+        TextBox4.Text = FormMain.Width
+        TextBox5.Text = FormMain.Height
+
+    End Sub
+    ''*****************************************************************
+    '' すべてチェックを押す
+    ''*****************************************************************
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+
+        ' Turns on the five automation steps and turns off minimise-on-copy and preview-after-tag.
+        CheckBox1.Checked = True
+        CheckBox2.Checked = True
+        CheckBox3.Checked = True
+        CheckBox4.Checked = True
+        CheckBox5.Checked = True
+        CheckBox10.Checked = False
+        CheckBox11.Checked = False
+
+    End Sub
+
+    '' 設定反映(
+    ''TextBox1・ComboBox1・ComboBox2・TextBox18・TextBox4・TextBox5・TextBox2・TextBox3・ComboBox4・ComboBox8・TextBox6・TextBox7・TextBox8・ComboBox5・ComboBox6・ComboBox7・CheckBox1・CheckBox2・CheckBox3・CheckBox4・CheckBox5・CheckBox6・CheckBox7・CheckBox8・CheckBox9・CheckBox10・CheckBox11・ComboBox9・CheckBox13・CheckBox14)
+    ''*****************************************************************
+
+    Private Sub SetAllConf()
+
+        My.Settings.amazonID = TextBox1.Text
+        ' The main window's ID box mirrors the stored associate ID.
+        FormMain.TextBox2.Text = TextBox1.Text
+
+        My.Settings.disColor = ComboBox1.Text
+        My.Settings.noImage_URL = ComboBox2.Text
+        ' Both boxes must hold whole numbers from -32768 to 32767. Empty or other text makes
+        ' CShort throw, and the settings below are not stored.
+        My.Settings.noImage_width = CShort(TextBox18.Text)
+        My.Settings.noImage_height = CShort(TextBox19.Text)
+        ' CInt throws the same way on empty or non-numeric size text.
+        My.Settings.sizeForm1 = New Size(CInt(TextBox4.Text), CInt(TextBox5.Text))
+        My.Settings.SearchBrowserPath = TextBox2.Text
+        My.Settings.BrowserPath = TextBox3.Text
+        My.Settings.awsAccesskey = TextBox6.Text
+        My.Settings.awsSecretkey = TextBox7.Text
+        My.Settings.imageEnd = TextBox8.Text
+
+        '商品検索で開くブラウザ
+
+        If ComboBox4.Text = "アマザー用ブラウザ" Then
+            My.Settings.SearchBrowser = "am"
+        ElseIf ComboBox4.Text = "指定するブラウザ" Then
+            My.Settings.SearchBrowser = "user"
+        Else
+            My.Settings.SearchBrowser = "default"
+        End If
+
+        'プレビューブラウザ
+        If ComboBox8.Text = "指定するブラウザ" Then
+            My.Settings.Browser = "user"
+        Else
+            My.Settings.Browser = "default"
+        End If
+
+        'URLのタイプ
+        If ComboBox5.Text = "シンプルなURL" Then
+            My.Settings.URLType = 0
+        Else
+            My.Settings.URLType = 1
+        End If
+
+        If ComboBox6.Text = "単位を付ける" Then
+            My.Settings.YenPercent = 1
+        Else
+            My.Settings.YenPercent = 0
+        End If
+
+        If ComboBox7.Text = "在庫状況" Then
+            My.Settings.stock = 1
+        Else
+            My.Settings.stock = 0
+        End If
+
+        My.Settings.check1 = CheckBox1.Checked
+        My.Settings.check2 = CheckBox2.Checked
+        My.Settings.check3 = CheckBox3.Checked
+        My.Settings.afterCopy = CheckBox4.Checked
+        My.Settings.copyDialogue = CheckBox5.Checked
+        My.Settings.disS = CheckBox6.Checked
+        My.Settings.disFC = CheckBox7.Checked
+        My.Settings.creditBRCheck = CheckBox8.Checked
+        My.Settings.noImage = CheckBox9.Checked
+        My.Settings.miniCheck = CheckBox10.Checked
+        My.Settings.afterTag = CheckBox11.Checked
+        My.Settings.Format = CheckBox12.Checked
+
+        If ComboBox9.Text = "指定する" Then
+            My.Settings.loadSize = 1
+        ElseIf ComboBox9.Text = "最小化" Then
+            My.Settings.loadSize = 2
+        Else
+            My.Settings.loadSize = 0
+
+        End If
+        'ドロップウインドウの挙動
+        My.Settings.alwaysDrop = CheckBox13.Checked
+
+        ' Always showing the drop window also ticks the main menu item and disables it so it
+        ' cannot be switched off. Clearing the option only re-enables the item and leaves the
+        ' window open.
+        If CheckBox13.Checked = True Then
+            If FormDrop.Visible = False Then
+                FormDrop.Show()
+                FormMain.DropCheckToolStripMenuItem.Checked = True
+            End If
+            FormMain.DropCheckToolStripMenuItem.Enabled = False
+        Else
+            FormMain.DropCheckToolStripMenuItem.Enabled = True
+        End If
+
+        '画像URLの指定を有効化するかどうか
+        My.Settings.imageConfig = CheckBox14.Checked
+    End Sub
+
+    ''*****************************************************************
+    '' 現在の設定をエクスポートする
+    ''*****************************************************************
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ' Exports are written next to the executable as "<name>.am".
+        Dim filePath As String = System.IO.Path.GetDirectoryName( _
+System.Reflection.Assembly.GetExecutingAssembly.Location)
+        Dim ExportStr As String
+        Dim Reply As String
+        Dim FBS As String = ""
+        Dim BadStr As Char() = System.IO.Path.GetInvalidFileNameChars
+        '使用できるファイル名が決まるまで繰り返す
+        Do While FBS = ""
+            ' InputBox returns an empty string both on Cancel and on an empty answer, and either
+            ' ends the export. The suggested name is DateString.
+            Reply = InputBox("現在適用されている設定をエクスポートします" & vbCrLf _
+                    & vbCrLf & "設定を保存するファイルに名前をつけてください", "設定のエクスポート", DateString)
+            If Reply <> "" Then
+                ' Names with characters Windows forbids in file names are refused and the prompt
+                ' repeats.
+                If Reply.IndexOfAny(BadStr) > -1 Then
+                    MessageBox.Show("これらの文字はファイル名に使えません" & vbCrLf & _
+                                    "\　/　:　*　?　""　<　>　|", "作成できません")
+                ElseIf System.IO.File.Exists(filePath & "\" & Reply & ".am") = True Then
+                    ' Answering No keeps FBS empty, so the loop asks for another name.
+                    If MessageBox.Show("同名のファイルがあります" & vbCrLf & "上書きしますか？", _
+                                       "すでに存在するファイル名です", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+                        FBS = "\" & Reply & ".am"
+                    End If
+                Else
+                    FBS = "\" & Reply & ".am"
+                End If
+            Else
+                Exit Sub '返答が無かった場合終了
+            End If
+        Loop
+
+        ' 全ての設定を一括で行う処理
+        Call SetAllConf()
+
+        FormMain.ApplySettings()
+
+        ' The associate ID comes before marker 0, and every later value is followed by the next
+        ' marker. The value after marker k is therefore read back with Replace_Plase_re(k). Import
+        ' reads them in this same order, so a new field must go at the end with a new closing
+        ' marker after it. Booleans are written as "True" or "False". Field 7 is the main menu
+        ' item's check state. templatePath, the image size, SearchPage and the sizeForm5/sizeForm4
+        ' values are not edited in this dialog.
+        ExportStr = My.Settings.amazonID & "(*^_^*)0&" _
+            & My.Settings.templatePath & "(*^_^*)1&" _
+            & FormMain.ImageSize & "(*^_^*)2&" _
+            & My.Settings.check1 & "(*^_^*)3&" _
+            & My.Settings.check2 & "(*^_^*)4&" _
+            & My.Settings.check3 & "(*^_^*)5&" _
+            & My.Settings.afterCopy & "(*^_^*)6&" _
+            & FormMain.DropCheckToolStripMenuItem.Checked & "(*^_^*)7&" _
+            & My.Settings.copyDialogue & "(*^_^*)8&" _
+            & My.Settings.disColor & "(*^_^*)9&" _
+            & My.Settings.disS & "(*^_^*)10&" _
+            & My.Settings.disFC & "(*^_^*)11&" _
+            & My.Settings.creditBRCheck & "(*^_^*)12&" _
+            & My.Settings.noImage & "(*^_^*)13&" _
+            & My.Settings.noImage_URL & "(*^_^*)14&" _
+            & My.Settings.noImage_width & "(*^_^*)15&" _
+            & My.Settings.noImage_height & "(*^_^*)16&" _
+            & My.Settings.SearchPage & "(*^_^*)17&" _
+            & My.Settings.sizeForm5.Width & "(*^_^*)18&" _
+            & My.Settings.sizeForm5.Height & "(*^_^*)19&" _
+            & My.Settings.sizeForm4.Width & "(*^_^*)20&" _
+            & My.Settings.sizeForm4.Height & "(*^_^*)21&" _
+            & My.Settings.SearchBrowser & "(*^_^*)22&" _
+            & My.Settings.miniCheck & "(*^_^*)23&" _
+            & My.Settings.URLType & "(*^_^*)24&" _
+            & My.Settings.afterTag & "(*^_^*)25&" _
+            & My.Settings.loadSize & "(*^_^*)26&" _
+            & My.Settings.sizeForm1.Width & "(*^_^*)27&" _
+            & My.Settings.sizeForm1.Height & "(*^_^*)28&" _
+            & My.Settings.YenPercent & "(*^_^*)29&" _
+            & My.Settings.stock & "(*^_^*)30&" _
+            & My.Settings.SearchBrowserPath & "(*^_^*)31&" _
+            & My.Settings.Browser & "(*^_^*)32&" _
+            & My.Settings.BrowserPath & "(*^_^*)33&" _
+            & My.Settings.Format & "(*^_^*)34&" _
+            & My.Settings.alwaysDrop & "(*^_^*)35&" _
+            & My.Settings.awsAccesskey & "(*^_^*)36&" _
+            & My.Settings.awsSecretkey & "(*^_^*)37&" _
+            & My.Settings.imageConfig & "(*^_^*)38&" _
+            & My.Settings.imageEnd & "(*^_^*)39&"
+
+        '指定された名前で保存
+        Dim sw As New System.IO.StreamWriter(filePath & FBS, False, System.Text.Encoding.Default)
+        ' OpenWrite below does not truncate, so this writer with append False first empties an
+        ' existing file. Without it, a shorter export would leave old bytes after the new text.
+        sw.Close()
+        '上書き/追記
+        Dim Fs As System.IO.FileStream = System.IO.File.OpenWrite(filePath + FBS)
+        ' This writer uses its default UTF-8, which matches the StreamReader default used by the
+        ' import. The Encoding.Default writer above writes no text.
+        Dim Sw2 As System.IO.StreamWriter = New System.IO.StreamWriter(Fs)
+        ' The file was just emptied, so the end is position zero.
+        Sw2.BaseStream.Seek(0, System.IO.SeekOrigin.End)
+        Dim aaa As String = ExportStr
+        ' WriteLine adds a line break after the last marker, and parsing ignores anything after
+        ' it.
+        Sw2.WriteLine(aaa)
+        'バッファをフラッシュ
+        Sw2.Flush()
+        Sw2.Close()
+        MessageBox.Show("現在の設定を適用し " + filePath & FBS + " に保存しました", "エクスポート完了")
+
+
+    End Sub
+
+    ''*****************************************************************
+    '' 設定ファイルの記述を解析して条件を返す
+    ''*****************************************************************
+    Private Function Replace_Plase_re(ByVal Find As String) As String
+        Dim pass As String = ""
+        ' Each field sits between its own marker and the next one. With temp
+        ' "id(*^_^*)0&C:\t\a.txt(*^_^*)1&...", Find "0" returns "C:\t\a.txt". The trailing "&"
+        ' keeps "(*^_^*)1&" from matching inside "(*^_^*)10&".
+        Dim FAS As String = "(*^_^*)" & Find & "&"
+        ' Byte plus Integer widens to Integer before concatenation, so Find "38" yields
+        ' "(*^_^*)39&". Find must be numeric text or CByte throws.
+        Dim TAS As String = "(*^_^*)" & CByte(Find) + 1 & "&"
+        ' IndexOf takes the first occurrence, so a field value that contains marker text shifts
+        ' every later field. If the closing marker is absent the length goes negative and
+        ' Substring throws; callers wrapped in Try then use their default.
+        pass = temp.Substring(temp.IndexOf(FAS) + FAS.Length, temp.IndexOf(TAS) - temp.IndexOf(FAS) - FAS.Length)
+        Return pass
+    End Function
+
+    'インポートボタン
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+
+        Dim open As New OpenFileDialog
+        Dim configStr As String
+        Dim Replace_Plase_re_Str As String = ""
+        Dim Replace_Plase_re_ImageSize As String
+        Dim Replace_Plase_re_check1 As String
+        Dim Replace_Plase_re_check2 As String
+        Dim Replace_Plase_re_check3 As String
+        Dim Replace_Plase_re_afterCopy As String
+        Dim Replace_Plase_re_DropCheck As String
+        Dim Replace_Plase_re_copyDialogue As String
+        Dim Replace_Plase_re_disColor As String
+        Dim Replace_Plase_re_disS As String
+        Dim Replace_Plase_re_disFC As String
+        Dim Replace_Plase_re_creditBRCheck As String
+        Dim Replace_Plase_re_noImage As String
+        Dim Replace_Plase_re_noImage_URL As String
+        Dim Replace_Plase_re_noImage_width As String
+        Dim Replace_Plase_re_noImage_height As String
+        Dim Replace_Plase_re_SearchPage As String
+        Dim Replace_Plase_re_sizeForm5 As Size
+        Dim Replace_Plase_re_sizeForm4 As Size
+        Dim Replace_Plase_re_SearchBrowser As String
+        Dim Replace_Plase_re_miniCheck As String
+        Dim Replace_Plase_re_URLType As Byte
+        Dim Replace_Plase_re_afterTag As String
+        Dim Replace_Plase_re_loadSize As Byte
+        Dim Replace_Plase_re_sizeForm1 As Size
+        Dim Replace_Plase_re_YenPercent As Byte
+        Dim Replace_Plase_re_stock As Byte
+        Dim Replace_Plase_re_SearchBrowserPath As String
+        Dim Replace_Plase_re_Browser As String
+        Dim Replace_Plase_re_BrowserPath As String
+        Dim Replace_Plase_re_Format As Boolean
+        Dim Replace_Plase_re_alwaysDrop As Boolean
+        Dim Replace_Plase_re_awsAccesskey As String
+        Dim Replace_Plase_re_awsSecretkey As String
+        Dim Replace_Plase_re_imageConfig As Boolean
+        Dim Replace_Plase_re_imageEnd As String
+
+        '指定先のオープンファイルダイアログ
+        open.InitialDirectory = System.IO.Path.GetDirectoryName( _
+  System.Reflection.Assembly.GetExecutingAssembly.Location)
+        'フィルタ
+        open.Filter = "アマザー設定ファイル (*.am)|*.am"
+        open.Title = "インポートするファイルを選択してください"
+        open.RestoreDirectory = True
+
+        'オープンダイアログを表示する
+        If open.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            'ファイルの読み込み
+            Dim sr As New System.IO.StreamReader(open.FileName)
+            ' The whole file is kept in temp because Replace_Plase_re searches it; it is cleared
+            ' only after a successful import.
+            temp = sr.ReadToEnd()
+            sr.Close()
+
+            ' Only a file without the marker is rejected. An empty associate ID still passes,
+            ' because the search string begins two characters into "(*^_^*)0".
+            If temp.IndexOf("^_^*)0") < 1 Then
+                MessageBox.Show("そのファイルからは設定情報が読み込めませんでした", "インポート失敗")
+                Exit Sub
+            End If
+
+            '' アソシエイトID を入力
+            configStr = temp.Substring(0, temp.IndexOf("(*^_^*)0"))
+            ' Imported values go straight into My.Settings and the main window, so pressing Cancel
+            ' afterwards does not undo them. Pressing OK instead rewrites every setting from this
+            ' dialog's controls.
+            My.Settings.amazonID = configStr
+            TextBox1.Text = configStr
+            FormMain.TextBox2.Text = configStr
+
+            '' ファイルパスを入力
+            Replace_Plase_re_Str = Replace_Plase_re("0")
+            My.Settings.templatePath = Replace_Plase_re_Str
+            FormMain.TemplatePath = Replace_Plase_re_Str
+            ' Keeps the last backslash and what follows, e.g. "C:\t\a.txt" shows "...\a.txt". A
+            ' path with no backslash gives a count of -1 and Remove throws.
+            FormMain.TextBox27.Text = "..." & Replace_Plase_re_Str.Remove(0, Replace_Plase_re_Str.LastIndexOf("\"))
+
+            'イメージの選択
+            Replace_Plase_re_ImageSize = Replace_Plase_re("1")
+            ' Only "0" to "3" select a radio button; other numbers are stored but leave the main
+            ' window's choice as it was. This field has no Try, so non-numeric text makes CByte
+            ' throw.
+            My.Settings.imageSize = CByte(Replace_Plase_re_ImageSize)
+
+            Select Case Replace_Plase_re_ImageSize
+                Case "1"
+                    FormMain.RadioButton1.Checked = True
+                Case "2"
+                    FormMain.RadioButton2.Checked = True
+                Case "3"
+                    FormMain.RadioButton3.Checked = True
+                Case "0"
+                    FormMain.RadioButton4.Checked = True
+            End Select
+
+
+            '' check1 を入力
+            Replace_Plase_re_check1 = Replace_Plase_re("2")
+
+
+            ' check1 and the drop flag are true only for "1" or "True". The other flags are false
+            ' only for "0" or "False", so unexpected text such as an empty field turns those on.
+            If Replace_Plase_re_check1 = "1" Or Replace_Plase_re_check1 = "True" Then
+                CheckBox1.Checked = True
+            Else
+                CheckBox1.Checked = False
+            End If
+            My.Settings.check1 = CheckBox1.Checked
+
+            '' check2 を入力
+            Replace_Plase_re_check2 = Replace_Plase_re("3")
+
+            If Replace_Plase_re_check2 = "0" Or Replace_Plase_re_check2 = "False" Then
+                CheckBox2.Checked = False
+            Else
+                CheckBox2.Checked = True
+            End If
+            My.Settings.check2 = CheckBox2.Checked
+
+            '' check3 を入力
+            Replace_Plase_re_check3 = Replace_Plase_re("4")
+
+            If Replace_Plase_re_check3 = "0" Or Replace_Plase_re_check3 = "False" Then
+                CheckBox3.Checked = False
+            Else
+                CheckBox3.Checked = True
+            End If
+            My.Settings.check3 = CheckBox3.Checked
+
+            '' afterCopy を入力
+            Replace_Plase_re_afterCopy = Replace_Plase_re("5")
+
+            If Replace_Plase_re_afterCopy = "0" Or Replace_Plase_re_afterCopy = "False" Then
+                CheckBox4.Checked = False
+            Else
+                CheckBox4.Checked = True
+            End If
+            My.Settings.afterCopy = CheckBox4.Checked
+
+            '' DropCheck を入力
+            Replace_Plase_re_DropCheck = Replace_Plase_re("6")
+            Dim dc As Boolean
+
+            If Replace_Plase_re_DropCheck = "1" Or Replace_Plase_re_DropCheck = "True" Then
+                dc = True
+            Else
+                dc = False
+            End If
+            ' The drop window is shown or closed to match the imported flag.
+            My.Settings.DropCheck = dc
+            FormMain.DropCheckToolStripMenuItem.Checked = dc
+            If dc = True Then
+                FormDrop.Show()
+            Else
+                FormDrop.Close()
+            End If
+
+            '' copyDialogue を入力
+            Replace_Plase_re_copyDialogue = Replace_Plase_re("7")
+            If Replace_Plase_re_copyDialogue = "0" Or Replace_Plase_re_copyDialogue = "False" Then
+                CheckBox5.Checked = False
+            Else
+                CheckBox5.Checked = True
+            End If
+            My.Settings.copyDialogue = CheckBox5.Checked
+
+            '' disColor を入力
+            Replace_Plase_re_disColor = Replace_Plase_re("8")
+            My.Settings.disColor = Replace_Plase_re_disColor
+            ComboBox1.Text = Replace_Plase_re_disColor
+
+            '' disS を入力
+            Replace_Plase_re_disS = Replace_Plase_re("9")
+            If Replace_Plase_re_disS = "0" Or Replace_Plase_re_disS = "False" Then
+                CheckBox6.Checked = False
+            Else
+                CheckBox6.Checked = True
+            End If
+            My.Settings.disS = CheckBox6.Checked
+
+            '' disFC を入力
+            Replace_Plase_re_disFC = Replace_Plase_re("10")
+            If Replace_Plase_re_disFC = "0" Or Replace_Plase_re_disFC = "False" Then
+                CheckBox7.Checked = False
+            Else
+                CheckBox7.Checked = True
+            End If
+            My.Settings.disFC = CheckBox7.Checked
+
+            '' creditBRCheck を入力
+            Replace_Plase_re_creditBRCheck = Replace_Plase_re("11")
+            If Replace_Plase_re_creditBRCheck = "0" Or Replace_Plase_re_creditBRCheck = "False" Then
+                CheckBox8.Checked = False
+            Else
+                CheckBox8.Checked = True
+            End If
+            My.Settings.creditBRCheck = CheckBox8.Checked
+
+            '' noImage を入力
+            Replace_Plase_re_noImage = Replace_Plase_re("12")
+            If Replace_Plase_re_noImage = "0" Or Replace_Plase_re_noImage = "False" Then
+                CheckBox9.Checked = False
+            Else
+                CheckBox9.Checked = True
+            End If
+            My.Settings.noImage = CheckBox9.Checked
+
+            '' noImage_URL を入力
+            Replace_Plase_re_noImage_URL = Replace_Plase_re("13")
+            My.Settings.noImage_URL = Replace_Plase_re_noImage_URL
+            ComboBox2.Text = Replace_Plase_re_noImage_URL
+
+            '' noImage_width を入力
+            Replace_Plase_re_noImage_width = Replace_Plase_re("14")
+            ' Written after ComboBox2.Text because picking a listed file name fires
+            ' ComboBox2_SelectedValueChanged, which overwrites both boxes with its preset size.
+            ' The file's numbers must land last.
+            TextBox18.Text = Replace_Plase_re_noImage_width
+            My.Settings.noImage_width = CShort(Replace_Plase_re_noImage_width)
+
+            '' noImage_height を入力
+            Replace_Plase_re_noImage_height = Replace_Plase_re("15")
+            TextBox19.Text = Replace_Plase_re_noImage_height
+            My.Settings.noImage_height = CShort(Replace_Plase_re_noImage_height)
+
+            '' SearchPage を入力
+            Replace_Plase_re_SearchPage = Replace_Plase_re("16")
+            My.Settings.SearchPage = Replace_Plase_re_SearchPage
+
+            '' sizeForm5 を入力
+            Try
+                ' From here most fields are wrapped in Try. A missing marker, or text that CInt,
+                ' CByte or CBool cannot read, falls back to the value in Catch instead of ending
+                ' the import.
+                Replace_Plase_re_sizeForm5 = New Size(CInt(Replace_Plase_re("17")), CInt(Replace_Plase_re("18")))
+            Catch ex As Exception
+                Replace_Plase_re_sizeForm5 = New Size(100, 100)
+            End Try
+            My.Settings.sizeForm5 = Replace_Plase_re_sizeForm5
+
+            '' sizeForm4 を入力
+            Try
+                Replace_Plase_re_sizeForm4 = New Size(CInt(Replace_Plase_re("19")), CInt(Replace_Plase_re("20")))
+            Catch ex As Exception
+                Replace_Plase_re_sizeForm4 = New Size(532, 439)
+            End Try
+            My.Settings.sizeForm4 = Replace_Plase_re_sizeForm4
+
+            '' SearchBrowser を入力
+            Replace_Plase_re_SearchBrowser = Replace_Plase_re("21")
+            My.Settings.SearchBrowser = Replace_Plase_re_SearchBrowser
+
+            ' Only "am" maps to its own entry. Any other stored value, "user" included, shows the
+            ' standard browser, while My.Settings keeps the file's value until OK saves what the
+            ' combo shows.
+            If Replace_Plase_re_SearchBrowser = "am" Then
+                ComboBox4.Text = "アマザー用ブラウザ"
+            Else
+                ComboBox4.Text = "標準のブラウザ"
+            End If
+
+            '' miniCheck を入力
+            Replace_Plase_re_miniCheck = Replace_Plase_re("22")
+            If Replace_Plase_re_miniCheck = "0" Or Replace_Plase_re_miniCheck = "False" Then
+                CheckBox10.Checked = False
+            Else
+                CheckBox10.Checked = True
+            End If
+            My.Settings.miniCheck = CheckBox10.Checked
+
+            '' URLType を入力
+            Try
+                Replace_Plase_re_URLType = CByte(Replace_Plase_re("23"))
+            Catch ex As Exception
+                Replace_Plase_re_URLType = 0
+            End Try
+
+            My.Settings.URLType = Replace_Plase_re_URLType
+            If Replace_Plase_re_URLType = 1 Then
+                ComboBox5.Text = "Amazonが生成するURL"
+            Else
+                ComboBox5.Text = "シンプルなURL"
+            End If
+
+            '' afterTag を入力
+            Try
+                Replace_Plase_re_afterTag = Replace_Plase_re("24")
+
+            Catch ex As Exception
+                Replace_Plase_re_afterTag = "False"
+            End Try
+
+            If Replace_Plase_re_afterTag = "0" Or Replace_Plase_re_afterTag = "False" Then
+                CheckBox11.Checked = False
+            Else
+                CheckBox11.Checked = True
+            End If
+            My.Settings.afterTag = CheckBox11.Checked
+
+            '' loadSize を入力
+            Try
+                Replace_Plase_re_loadSize = CByte(Replace_Plase_re("25"))
+            Catch ex As Exception
+                Replace_Plase_re_loadSize = 0
+            End Try
+
+            My.Settings.loadSize = Replace_Plase_re_loadSize
+
+            If Replace_Plase_re_loadSize = 1 Then
+                ComboBox9.Text = "指定する"
+            ElseIf Replace_Plase_re_loadSize = 2 Then
+                ComboBox9.Text = "最小化"
+            Else
+                ComboBox9.Text = "指定しない"
+            End If
+
+            '' sizeForm1 を入力
+            Try
+                Replace_Plase_re_sizeForm1 = New Size(CInt(Replace_Plase_re("26")), CInt(Replace_Plase_re("27")))
+            Catch ex As Exception
+                Replace_Plase_re_sizeForm1 = New Size(585, 555)
+            End Try
+            My.Settings.sizeForm1 = Replace_Plase_re_sizeForm1
+
+            '' YenPercent を入力
+            Try
+                Replace_Plase_re_YenPercent = CByte(Replace_Plase_re("28"))
+            Catch ex As Exception
+                Replace_Plase_re_YenPercent = 1
+            End Try
+
+            My.Settings.YenPercent = Replace_Plase_re_YenPercent
+            If Replace_Plase_re_YenPercent = 1 Then
+                ComboBox6.Text = "単位を付ける"
+            Else
+                ComboBox6.Text = "単位を付けない"
+            End If
+
+
+            '' stock を入力
+            Try
+                Replace_Plase_re_stock = CByte(Replace_Plase_re("29"))
+            Catch ex As Exception
+                Replace_Plase_re_stock = 0
+            End Try
+
+            My.Settings.stock = Replace_Plase_re_stock
+
+            If Replace_Plase_re_stock = 1 Then
+                ComboBox7.Text = "在庫状況"
+            Else
+                ComboBox7.Text = "発送可能時期（従来の表記）"
+            End If
+
+            '' SearchBrowserPath を入力
+            Try
+                Replace_Plase_re_SearchBrowserPath = Replace_Plase_re("30")
+            Catch ex As Exception
+                Replace_Plase_re_SearchBrowserPath = "C:\Program Files\Internet Explorer\IEXPLORE.EXE"
+            End Try
+            My.Settings.SearchBrowserPath = Replace_Plase_re_SearchBrowserPath
+            TextBox2.Text = Replace_Plase_re_SearchBrowserPath
+
+            '' Browser を入力
+            Try
+                Replace_Plase_re_Browser = Replace_Plase_re("31")
+            Catch ex As Exception
+                Replace_Plase_re_Browser = "default"
+            End Try
+
+            My.Settings.Browser = Replace_Plase_re_Browser
+
+            If Replace_Plase_re_Browser = "user" Then
+                ComboBox8.Text = "指定するブラウザ"
+            Else
+                ComboBox8.Text = "標準のブラウザ"
+            End If
+
+            '' BrowserPath を入力
+            Try
+                Replace_Plase_re_BrowserPath = Replace_Plase_re("32")
+            Catch ex As Exception
+                Replace_Plase_re_BrowserPath = "C:\Program Files\Internet Explorer\IEXPLORE.EXE"
+            End Try
+            My.Settings.BrowserPath = Replace_Plase_re_BrowserPath
+            TextBox3.Text = Replace_Plase_re_BrowserPath
+
+            'Format を入力
+            Try
+                Replace_Plase_re_Format = CBool(Replace_Plase_re("33"))
+            Catch ex As Exception
+                Replace_Plase_re_Format = False
+            End Try
+            CheckBox12.Checked = Replace_Plase_re_Format
+            My.Settings.Format = Replace_Plase_re_Format
+
+            'alwaysDrop を入力
+            Try
+                Replace_Plase_re_alwaysDrop = CBool(Replace_Plase_re("34"))
+            Catch ex As Exception
+                Replace_Plase_re_alwaysDrop = False
+            End Try
+            CheckBox13.Checked = Replace_Plase_re_alwaysDrop
+            My.Settings.alwaysDrop = Replace_Plase_re_alwaysDrop
+
+            'awsAccesskey を入力
+            Try
+                Replace_Plase_re_awsAccesskey = Replace_Plase_re("35")
+            Catch ex As Exception
+                Replace_Plase_re_awsAccesskey = "[default]"
+            End Try
+            My.Settings.awsAccesskey = Replace_Plase_re_awsAccesskey
+
+            'awsSecretkey を入力
+            Try
+                Replace_Plase_re_awsSecretkey = Replace_Plase_re("36")
+            Catch ex As Exception
+                Replace_Plase_re_awsSecretkey = "[default]"
+            End Try
+            My.Settings.awsSecretkey = Replace_Plase_re_awsSecretkey
+
+            'imageConfig を入力
+            Try
+                Replace_Plase_re_imageConfig = CBool(Replace_Plase_re("37"))
+            Catch ex As Exception
+                Replace_Plase_re_imageConfig = False
+            End Try
+            CheckBox14.Checked = Replace_Plase_re_imageConfig
+            My.Settings.imageConfig = Replace_Plase_re_imageConfig
+
+            'imageEnd を入力
+            Try
+                Replace_Plase_re_imageEnd = Replace_Plase_re("38")
+            Catch ex As Exception
+                Replace_Plase_re_imageEnd = "_SL200_.jpg"
+            End Try
+            My.Settings.imageEnd = Replace_Plase_re_imageEnd
+
+            FormMain.ApplySettings()
+
+            'テンポラリ初期化
+            temp = ""
+            MessageBox.Show("設定を読み込んで適用しました", "インポート完了")
+
+        End If
+
+    End Sub
+
+    ''*****************************************************************
+    '' ブラウザ指定ボタン
+    ''*****************************************************************
+
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        'オープンダイアログを作成
+        Dim open As New OpenFileDialog
+
+        '指定先のオープンファイルダイアログ
+        open.InitialDirectory = System.IO.Path.GetDirectoryName( _
+  System.Reflection.Assembly.GetExecutingAssembly.Location)
+        'フィルタを設定する
+        open.Filter = ".exeファイル (*.exe)|*.exe"
+        open.Title = "ブラウザを指定してください"
+        open.RestoreDirectory = True
+
+        'オープンダイアログを表示する
+        If open.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            TextBox2.Text = open.FileName
+
+        End If
+
+    End Sub
+
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        'オープンダイアログを作成
+        Dim open As New OpenFileDialog
+
+        '指定先のオープンファイルダイアログ
+        open.InitialDirectory = System.IO.Path.GetDirectoryName( _
+  System.Reflection.Assembly.GetExecutingAssembly.Location)
+
+        'フィルタを設定する
+        open.Filter = "ブラウザの実行ファイル (*.exe)|*.exe"
+        open.Title = "ブラウザを指定してください"
+        open.RestoreDirectory = True
+
+        'オープンダイアログを表示する
+        If open.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            TextBox3.Text = open.FileName
+
+        End If
+
+
+    End Sub
+
+    ''*****************************************************************
+    '' 設定OKボタン
+    ''*****************************************************************
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        'すべての設定を一括で行う処理
+        SetAllConf()
+
+        ' ApplySettings is called only after SetAllConf has stored every value.
+        FormMain.ApplySettings()
+        '設定画面を閉じる
+        Me.Close()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub FormSub_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' Restores the flag cleared in Load, and runs on OK, Cancel and the title-bar close alike.
+        FormDrop.TopMost = True
+    End Sub
+
+End Class
