@@ -41,12 +41,12 @@ Public Class DropForm
     End Sub
 
     Private Sub DropForm_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
-        TextBox1.Text = FormMain.gb(e.Data.GetData(DataFormats.Text).ToString)
+        TextBox1.Text = MainForm.ExtractAsinFromUrl(e.Data.GetData(DataFormats.Text).ToString)
     End Sub
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
 
-        ' Enter: a URL is first passed through FormMain.gb, and a result that is not 10 or 13
+        ' Enter: a URL is first passed through MainForm.ExtractAsinFromUrl, and a result that is not 10 or 13
         ' characters long returns without the warning below.
         If e.KeyValue = 13 Then '↵ Enterが押された時の処理
             e.Handled = True
@@ -54,7 +54,7 @@ Public Class DropForm
 
             fn = Trim(TextBox1.Text)
             If fn.StartsWith("http") Then '入力された場所がURLの場合
-                TextBox1.Text = FormMain.gb(fn)
+                TextBox1.Text = MainForm.ExtractAsinFromUrl(fn)
                 If TextBox1.Text.Length = 10 Or TextBox1.Text.Length = 13 Then '文字数が10 or 13桁なら何もしない
                 Else
                     Return '文字数が10 or 13 以外の時は処理を抜ける
@@ -76,25 +76,25 @@ Public Class DropForm
             ' Makes full-width characters half-width, strips hyphens and upper-cases, e.g.
             ' "b00-1x" becomes "B001X".
             TextBox1.Text = StrConv(Trim(TextBox1.Text), VbStrConv.Narrow).Replace("-", "").ToUpper()
-            FormMain.TextBox1.Text = TextBox1.Text
+            MainForm.TextBox1.Text = TextBox1.Text
 
-            If FormMain.WindowState = FormWindowState.Minimized Then
-                FormMain.WindowState = FormWindowState.Normal '最小化されていたら通常サイズに戻す
+            If MainForm.WindowState = FormWindowState.Minimized Then
+                MainForm.WindowState = FormWindowState.Normal '最小化されていたら通常サイズに戻す
             End If
-            ' With check1 on, the search runs only when the code differs from FormMain.bg.
+            ' With check1 on, the search runs only when the code differs from MainForm._asinCode.
             ' Otherwise the main window is just brought forward.
             If My.Settings.check1 = True Then '連続検索する設定だったら、入力されたISBN/ASINが前回の物と違った時に検索かける
-                If TextBox1.Text = FormMain.bg Then
+                If TextBox1.Text = MainForm._asinCode Then
                 Else
                     e.Handled = True
-                    FormMain.Button1.PerformClick()
+                    MainForm.Button1.PerformClick()
                 End If
             End If
-            FormMain.Activate()
+            MainForm.Activate()
         End If
 
         If e.KeyValue = 116 Then   ' F5が押された時
-            FormMain.DropCheckToolStripMenuItem.Checked = False  'ドロップチェック機能を無効にする
+            MainForm.DropCheckToolStripMenuItem.Checked = False  'ドロップチェック機能を無効にする
             My.Settings.DropCheck = False
             Me.Close()
         End If
@@ -110,7 +110,7 @@ Public Class DropForm
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If My.Settings.alwaysDrop = True Then
-            FormMain.Close()
+            MainForm.Close()
         Else
             Me.Close()
         End If
@@ -120,7 +120,7 @@ Public Class DropForm
     ''' Every close path clears the menu check and DropCheck, keeping both in step with this window.
     ''' </summary>
     Private Sub DropForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        FormMain.DropCheckToolStripMenuItem.Checked = False
+        MainForm.DropCheckToolStripMenuItem.Checked = False
         My.Settings.DropCheck = False
     End Sub
 

@@ -281,7 +281,7 @@ Public Class MainForm
         If My.Settings.DropCheck = True Then
             'チェックを入れる
             DropCheckToolStripMenuItem.Checked = True
-            FormDrop.Show()
+            DropForm.Show()
             ' With alwaysDrop the menu item is disabled, so the drop window cannot be hidden from
             ' the menu.
             If My.Settings.alwaysDrop = True Then
@@ -514,14 +514,14 @@ Public Class MainForm
     Private Sub DropCheckToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DropCheckToolStripMenuItem.Click
         ' CheckOnClick flips Checked before Click is raised, so this reads the new state.
         If DropCheckToolStripMenuItem.Checked = True Then
-            FormDrop.Show()
+            DropForm.Show()
         Else
-            FormDrop.Close()
+            DropForm.Close()
         End If
     End Sub
 
     Private Sub OptionOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionOToolStripMenuItem.Click
-        FormConfig.ShowDialog(Me)
+        SettingsForm.ShowDialog(Me)
     End Sub
 
 
@@ -548,7 +548,7 @@ Public Class MainForm
     End Sub
 
     Private Sub VersionAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersionAToolStripMenuItem.Click
-        FormVersion.ShowDialog(Me)
+        VersionForm.ShowDialog(Me)
     End Sub
 
     'テキストの修正など
@@ -719,6 +719,10 @@ Public Class MainForm
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
         RichTextBox1.Paste()
+    End Sub
+
+    Private Sub AllSeleAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        RichTextBox1.SelectAll()
     End Sub
 
     'ラジオボタン
@@ -1498,7 +1502,7 @@ Public Class MainForm
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        FormSelectTP.ShowDialog(Me)
+        SelectTemplateForm.ShowDialog(Me)
     End Sub
 
 

@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Lists .txt and .htm templates from one folder, previews the selected one, and hands its path to
-''' FormMain on OK.
+''' MainForm on OK.
 ''' </summary>
 Public Class SelectTemplateForm
     Private appPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
@@ -11,13 +11,13 @@ Public Class SelectTemplateForm
         Me.Size = My.Settings.sizeForm4
 
         ' The folder is taken from "templates" beside the executable, or else from the folder of
-        ' FormMain.bh. If neither exists the dialog closes. The second path has no trailing
+        ' MainForm._templatePath. If neither exists the dialog closes. The second path has no trailing
         ' backslash, so item names then start with one, and folder plus item still rebuilds the
         ' full path.
         If Directory.Exists(appPath & "\templates\") = True Then
             TextBox4.Text = appPath & "\templates\"
-        ElseIf File.Exists(FormMain.bh) = True Then
-            TextBox4.Text = FormMain.bh.Substring(0, FormMain.bh.LastIndexOf("\"))
+        ElseIf File.Exists(MainForm._templatePath) = True Then
+            TextBox4.Text = MainForm._templatePath.Substring(0, MainForm._templatePath.LastIndexOf("\"))
         Else
             MessageBox.Show("テンプレートフォルダがありません" & vbCrLf & "アマザーのファイル構成を見直してみてください", "アマザー")
             Me.Close()
@@ -26,7 +26,7 @@ Public Class SelectTemplateForm
         Dim folderLength As Integer = TextBox4.Text.Length
         ' TextBox27 holds "...\" plus the name (set in Button1_Click), so "...\book.txt" gives
         ' "book.txt".
-        Dim lastTemplate As String = FormMain.TextBox27.Text.Remove(0, 4)
+        Dim lastTemplate As String = MainForm.TextBox27.Text.Remove(0, 4)
         Dim txtFile As String
         Dim htmFile As String
         ' .txt entries are always listed before .htm entries.
@@ -140,11 +140,11 @@ Public Class SelectTemplateForm
         If ListBox1.SelectedItem Is Nothing Then
             MessageBox.Show("リストからテンプレートファイルを選択してください", "アマザー")
         Else
-            FormMain.bh = TextBox4.Text + ListBox1.Text '選択されたファイルを送る
+            MainForm._templatePath = TextBox4.Text + ListBox1.Text '選択されたファイルを送る
             My.Settings.templatePath = TextBox4.Text + ListBox1.Text
 
             ' The "...\" prefix is what Load removes to find this template again.
-            FormMain.TextBox27.Text = "...\" & ListBox1.Text
+            MainForm.TextBox27.Text = "...\" & ListBox1.Text
             Me.Close()
         End If
     End Sub

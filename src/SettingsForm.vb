@@ -129,7 +129,7 @@ Public Class SettingsForm
         ComboBox1.Text = My.Settings.disColor
         ' Cleared while this dialog is open and set back to True in FormClosed, whatever it was
         ' before.
-        FormDrop.TopMost = False
+        DropForm.TopMost = False
 
 
     End Sub
@@ -253,8 +253,8 @@ Public Class SettingsForm
     '' 現在のサイズを適用
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         ' The main window's outer Width and Height, border included.
-        TextBox4.Text = FormMain.Width
-        TextBox5.Text = FormMain.Height
+        TextBox4.Text = MainForm.Width
+        TextBox5.Text = MainForm.Height
 
     End Sub
     ''*****************************************************************
@@ -281,7 +281,7 @@ Public Class SettingsForm
 
         My.Settings.amazonID = TextBox1.Text
         ' The main window's ID box mirrors the stored associate ID.
-        FormMain.TextBox2.Text = TextBox1.Text
+        MainForm.TextBox2.Text = TextBox1.Text
 
         My.Settings.disColor = ComboBox1.Text
         My.Settings.noImage_URL = ComboBox2.Text
@@ -361,13 +361,13 @@ Public Class SettingsForm
         ' cannot be switched off. Clearing the option only re-enables the item and leaves the
         ' window open.
         If CheckBox13.Checked = True Then
-            If FormDrop.Visible = False Then
-                FormDrop.Show()
-                FormMain.DropCheckToolStripMenuItem.Checked = True
+            If DropForm.Visible = False Then
+                DropForm.Show()
+                MainForm.DropCheckToolStripMenuItem.Checked = True
             End If
-            FormMain.DropCheckToolStripMenuItem.Enabled = False
+            MainForm.DropCheckToolStripMenuItem.Enabled = False
         Else
-            FormMain.DropCheckToolStripMenuItem.Enabled = True
+            MainForm.DropCheckToolStripMenuItem.Enabled = True
         End If
 
         '画像URLの指定を有効化するかどうか
@@ -415,7 +415,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         ' 全ての設定を一括で行う処理
         Call SetAllConf()
 
-        FormMain.ApplySettings()
+        MainForm.LoadSettings()
 
         ' The associate ID comes before marker 0, and every later value is followed by the next
         ' marker. The value after marker k is therefore read back with Replace_Plase_re(k). Import
@@ -425,12 +425,12 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         ' values are not edited in this dialog.
         ExportStr = My.Settings.amazonID & "(*^_^*)0&" _
             & My.Settings.templatePath & "(*^_^*)1&" _
-            & FormMain.ImageSize & "(*^_^*)2&" _
+            & MainForm._imageSize & "(*^_^*)2&" _
             & My.Settings.check1 & "(*^_^*)3&" _
             & My.Settings.check2 & "(*^_^*)4&" _
             & My.Settings.check3 & "(*^_^*)5&" _
             & My.Settings.afterCopy & "(*^_^*)6&" _
-            & FormMain.DropCheckToolStripMenuItem.Checked & "(*^_^*)7&" _
+            & MainForm.DropCheckToolStripMenuItem.Checked & "(*^_^*)7&" _
             & My.Settings.copyDialogue & "(*^_^*)8&" _
             & My.Settings.disColor & "(*^_^*)9&" _
             & My.Settings.disS & "(*^_^*)10&" _
@@ -580,15 +580,15 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             ' dialog's controls.
             My.Settings.amazonID = configStr
             TextBox1.Text = configStr
-            FormMain.TextBox2.Text = configStr
+            MainForm.TextBox2.Text = configStr
 
             '' ファイルパスを入力
             Replace_Plase_re_Str = Replace_Plase_re("0")
             My.Settings.templatePath = Replace_Plase_re_Str
-            FormMain.TemplatePath = Replace_Plase_re_Str
+            MainForm._templatePath = Replace_Plase_re_Str
             ' Keeps the last backslash and what follows, e.g. "C:\t\a.txt" shows "...\a.txt". A
             ' path with no backslash gives a count of -1 and Remove throws.
-            FormMain.TextBox27.Text = "..." & Replace_Plase_re_Str.Remove(0, Replace_Plase_re_Str.LastIndexOf("\"))
+            MainForm.TextBox27.Text = "..." & Replace_Plase_re_Str.Remove(0, Replace_Plase_re_Str.LastIndexOf("\"))
 
             'イメージの選択
             Replace_Plase_re_ImageSize = Replace_Plase_re("1")
@@ -599,13 +599,13 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             Select Case Replace_Plase_re_ImageSize
                 Case "1"
-                    FormMain.RadioButton1.Checked = True
+                    MainForm.RadioButton1.Checked = True
                 Case "2"
-                    FormMain.RadioButton2.Checked = True
+                    MainForm.RadioButton2.Checked = True
                 Case "3"
-                    FormMain.RadioButton3.Checked = True
+                    MainForm.RadioButton3.Checked = True
                 Case "0"
-                    FormMain.RadioButton4.Checked = True
+                    MainForm.RadioButton4.Checked = True
             End Select
 
 
@@ -663,11 +663,11 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             End If
             ' The drop window is shown or closed to match the imported flag.
             My.Settings.DropCheck = dc
-            FormMain.DropCheckToolStripMenuItem.Checked = dc
+            MainForm.DropCheckToolStripMenuItem.Checked = dc
             If dc = True Then
-                FormDrop.Show()
+                DropForm.Show()
             Else
-                FormDrop.Close()
+                DropForm.Close()
             End If
 
             '' copyDialogue を入力
@@ -951,7 +951,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             End Try
             My.Settings.imageEnd = Replace_Plase_re_imageEnd
 
-            FormMain.ApplySettings()
+            MainForm.LoadSettings()
 
             'テンポラリ初期化
             temp = ""
@@ -1017,8 +1017,8 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         'すべての設定を一括で行う処理
         SetAllConf()
 
-        ' ApplySettings is called only after SetAllConf has stored every value.
-        FormMain.ApplySettings()
+        ' LoadSettings is called only after SetAllConf has stored every value.
+        MainForm.LoadSettings()
         '設定画面を閉じる
         Me.Close()
     End Sub
@@ -1029,7 +1029,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
     Private Sub FormSub_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Restores the flag cleared in Load, and runs on OK, Cancel and the title-bar close alike.
-        FormDrop.TopMost = True
+        DropForm.TopMost = True
     End Sub
 
 End Class

@@ -42,7 +42,7 @@ Partial Class VersionForm
         'Button1
         '
         Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button1.BackgroundImage = Global.Amazer.My.Resources.Resources.closered
+        Me.Button1.BackgroundImage = Global.Amazer.My.Resources.ImageResources.closered
         Me.Button1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Button1.FlatAppearance.BorderSize = 0
@@ -59,7 +59,7 @@ Partial Class VersionForm
         '
         Me.PictureBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PictureBox1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox1.Image = Global.Amazer.My.Resources.Resources.title3
+        Me.PictureBox1.Image = Global.Amazer.My.Resources.ImageResources.title3
         Me.PictureBox1.Location = New System.Drawing.Point(267, 92)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(221, 54)

@@ -1,5 +1,5 @@
 Namespace My
-    Partial Friend Class SingleInstanceApplication
+    Partial Friend Class MyApplication
 
         Private Sub MyApplication_StartupNextInstance(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupNextInstanceEventArgs) Handles Me.StartupNextInstance
             Dim arg As String

@@ -1,0 +1,110 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's forms on one thread with its own message loop, as the program does, and
+''' answers the modal boxes they open so that no test waits on one.
+''' </summary>
+Friend NotInheritable Class Ui
+    Private Shared host As Control
+    Private Shared ReadOnly startLock As New Object
+
+    ''' <summary>Text typed into the next InputBoxes, in order; with none queued, OK takes the default.</summary>
+    Friend Shared ReadOnly Answers As New Queue(Of String)
+    ''' <summary>The button pressed on a message box.</summary>
+    Friend Shared Reply As DialogResult = DialogResult.OK
+    ''' <summary>"caption|text" of each box answered.</summary>
+    Friend Shared ReadOnly Shown As New List(Of String)
+
+    Friend Shared Sub Run(ByVal action As Action)
+        SyncLock startLock
+            If host Is Nothing Then
+                Dim ready As New ManualResetEvent(False)
+                Dim t As New Thread(
+                    Sub()
+                        host = New Control()
+                        host.CreateControl()
+                        Dim watcher As New System.Windows.Forms.Timer With {.Interval = 50}
+                        AddHandler watcher.Tick, AddressOf AnswerBoxes
+                        watcher.Start()
+                        ready.Set()
+                        Application.Run()
+                    End Sub)
+                t.SetApartmentState(ApartmentState.STA)
+                t.IsBackground = True
+                t.Start()
+                ready.WaitOne()
+            End If
+        End SyncLock
+        host.Invoke(action)
+    End Sub
+
+    ''' <summary>Clears what earlier tests left: answers, shown boxes and the reply.</summary>
+    Friend Shared Sub Reset()
+        Answers.Clear()
+        Shown.Clear()
+        Reply = DialogResult.OK
+    End Sub
+
+    Private Shared Sub AnswerBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            If Not f.Modal OrElse f.GetType().Assembly Is GetType(Amazer.MainForm).Assembly Then Continue For
+            Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim text As String = If(field Is Nothing, "", CStr(field.GetValue(f)))
+            Dim box As TextBox = FindTextBox(f)
+            If box Is Nothing Then
+                Shown.Add(f.Text & "|" & text)
+                f.DialogResult = Reply
+            Else
+                Shown.Add(f.Text & "|" & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                If Answers.Count > 0 Then box.Text = Answers.Dequeue()
+                f.DialogResult = DialogResult.OK
+            End If
+        Next
+    End Sub
+
+    Private Shared Function FindTextBox(ByVal parent As Control) As TextBox
+        For Each c As Control In parent.Controls
+            If TypeOf c Is TextBox Then Return DirectCast(c, TextBox)
+            Dim inner As TextBox = FindTextBox(c)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Raises KeyPress on a control, as typing the key does.</summary>
+    Friend Shared Sub Press(ByVal c As Control, ByVal key As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {New KeyPressEventArgs(key)})
+    End Sub
+End Class
+
+''' <summary>
+''' Base of the tests that start the program: default settings with the associate ID and key pair
+''' already given, so that no first-run prompt shows; every form is closed afterwards.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Protected Sub New()
+        Ui.Reset()
+        Global.Amazer.My.Settings.Reset()
+        Global.Amazer.My.Settings.amazonID = "tester-22"
+        Global.Amazer.My.Settings.awsAccesskey = "AKIDTEST"
+        Global.Amazer.My.Settings.awsSecretkey = "SECRETTEST"
+    End Sub
+
+    ''' <summary>Shows the main window as My.Application does and returns it.</summary>
+    Protected Shared Function Start() As Amazer.MainForm
+        Dim main As Amazer.MainForm = Global.Amazer.My.MyProject.Forms.MainForm
+        main.Show()
+        Return main
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+                       f.Close()
+                   Next
+               End Sub)
+    End Sub
+End Class
