@@ -1305,6 +1305,7 @@ Public Class MainForm
                     '値引き額
                     TextBox21.Text = TextBox21.Text.Replace("¥", "")
                     TextBox21.Text = TextBox21.Text.Replace("¥ ", "")
+                    TextBox21.Text = TextBox21.Text.Replace("￥", "")
                 End If
 
                 'ポイント

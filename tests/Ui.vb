@@ -8,6 +8,8 @@ Imports System.Threading
 Friend NotInheritable Class Ui
     Private Shared host As Control
     Private Shared ReadOnly startLock As New Object
+    Private Shared ReadOnly handled As New HashSet(Of Form)
+    Private Shared api As ApiStub.ApiServer
 
     ''' <summary>Text typed into the next InputBoxes, in order; with none queued, OK takes the default.</summary>
     Friend Shared ReadOnly Answers As New Queue(Of String)
@@ -15,6 +17,8 @@ Friend NotInheritable Class Ui
     Friend Shared Reply As DialogResult = DialogResult.OK
     ''' <summary>"caption|text" of each box answered.</summary>
     Friend Shared ReadOnly Shown As New List(Of String)
+    ''' <summary>What is done with the program's next modal window; without it, the window is closed.</summary>
+    Friend Shared OnDialog As Action(Of Form)
 
     Friend Shared Sub Run(ByVal action As Action)
         SyncLock startLock
@@ -39,16 +43,33 @@ Friend NotInheritable Class Ui
         host.Invoke(action)
     End Sub
 
-    ''' <summary>Clears what earlier tests left: answers, shown boxes and the reply.</summary>
+    ''' <summary>
+    ''' Clears what earlier tests left, and makes the API stand-in, which takes the key pair
+    ''' AKIDTEST and SECRETTEST, the proxy of the program's requests.
+    ''' </summary>
     Friend Shared Sub Reset()
         Answers.Clear()
         Shown.Clear()
         Reply = DialogResult.OK
+        OnDialog = Nothing
+        If api Is Nothing Then
+            api = New ApiStub.ApiServer(0, "AKIDTEST", "SECRETTEST")
+            api.Start()
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & api.Port)
+        End If
     End Sub
 
     Private Shared Sub AnswerBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-            If Not f.Modal OrElse f.GetType().Assembly Is GetType(Amazer.MainForm).Assembly Then Continue For
+            If Not f.Modal Then Continue For
+            If f.GetType().Assembly Is GetType(Amazer.MainForm).Assembly Then
+                If handled.Add(f) Then
+                    Dim action As Action(Of Form) = If(OnDialog, Sub(d) d.Close())
+                    OnDialog = Nothing
+                    f.BeginInvoke(action, f)
+                End If
+                Continue For
+            End If
             Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim text As String = If(field Is Nothing, "", CStr(field.GetValue(f)))
             Dim box As TextBox = FindTextBox(f)
@@ -72,9 +93,14 @@ Friend NotInheritable Class Ui
         Return Nothing
     End Function
 
+    ''' <summary>Raises an event of a control through its On... method, as Windows Forms does.</summary>
+    Friend Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
+    End Sub
+
     ''' <summary>Raises KeyPress on a control, as typing the key does.</summary>
     Friend Shared Sub Press(ByVal c As Control, ByVal key As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {New KeyPressEventArgs(key)})
+        Raise(c, "OnKeyPress", New KeyPressEventArgs(key))
     End Sub
 End Class
 
