@@ -1727,8 +1727,11 @@ Public Class MainForm
         mytext = Replace(mytext, "php" + """", "php" + """" + "\cf0\cf1 ")
 
         ' Only the display changes. RichTextBox1.Text stays the plain generated tag, and preview
-        ' and copy both use it.
+        ' and copy both use it. Where the round trip changes the text itself (Mono writes
+        ' non-ASCII characters into Rtf in a form it reads back wrongly), the plain tag is put back
+        ' without colours; line breaks may change on the way and don't count.
         RichTextBox1.Rtf = mytext
+        If RichTextBox1.Text.Replace(vbCr, "").Replace(vbLf, "") <> readtext.Replace(vbCr, "").Replace(vbLf, "") Then RichTextBox1.Text = readtext
 
         'フォーカス 
         Button2.Focus()

@@ -10,6 +10,7 @@ Friend NotInheritable Class Ui
     Private Shared ReadOnly startLock As New Object
     Private Shared ReadOnly handled As New HashSet(Of Form)
     Private Shared api As ApiStub.ApiServer
+    Private Shared failure As Exception
 
     ''' <summary>Text typed into the next InputBoxes, in order; with none queued, OK takes the default.</summary>
     Friend Shared ReadOnly Answers As New Queue(Of String)
@@ -41,6 +42,11 @@ Friend NotInheritable Class Ui
             End If
         End SyncLock
         host.Invoke(action)
+        If failure IsNot Nothing Then
+            Dim ex As Exception = failure
+            failure = Nothing
+            Throw New Exception("In a dialog of the program: " & ex.Message, ex)
+        End If
     End Sub
 
     ''' <summary>
@@ -66,28 +72,37 @@ Friend NotInheritable Class Ui
                 If handled.Add(f) Then
                     Dim action As Action(Of Form) = If(OnDialog, Sub(d) d.Close())
                     OnDialog = Nothing
-                    f.BeginInvoke(action, f)
+                    f.BeginInvoke(New Action(
+                        Sub()
+                            Try
+                                action(f)
+                            Catch ex As Exception
+                                failure = ex
+                                f.Close()
+                            End Try
+                        End Sub))
                 End If
                 Continue For
             End If
             Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim text As String = If(field Is Nothing, "", CStr(field.GetValue(f)))
-            Dim box As TextBox = FindTextBox(f)
-            If box Is Nothing Then
+            Dim input As Control = FindInput(f)
+            If input Is Nothing Then
                 Shown.Add(f.Text & "|" & text)
                 f.DialogResult = Reply
             Else
                 Shown.Add(f.Text & "|" & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                If Answers.Count > 0 Then box.Text = Answers.Dequeue()
-                f.DialogResult = DialogResult.OK
+                If Answers.Count > 0 Then input.Text = Answers.Dequeue()
+                If f.AcceptButton Is Nothing Then f.DialogResult = DialogResult.OK Else f.AcceptButton.PerformClick()
             End If
         Next
     End Sub
 
-    Private Shared Function FindTextBox(ByVal parent As Control) As TextBox
+    ' The box typed into: an InputBox's text box, or a file dialog's file name.
+    Private Shared Function FindInput(ByVal parent As Control) As Control
         For Each c As Control In parent.Controls
-            If TypeOf c Is TextBox Then Return DirectCast(c, TextBox)
-            Dim inner As TextBox = FindTextBox(c)
+            If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then Return c
+            Dim inner As Control = FindInput(c)
             If inner IsNot Nothing Then Return inner
         Next
         Return Nothing
