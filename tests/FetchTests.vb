@@ -49,7 +49,9 @@ Public Class FetchTests
         Global.Amazer.My.Settings.stock = 1
         Global.Amazer.My.Settings.Format = True
         Ui.Run(Sub()
-                   Dim main As MainForm = Fetch("b00005r23y")
+                   Dim main As MainForm = Start()
+                   main.TextBox1.Text = "b00005r23y"
+                   Ui.Press(main.TextBox1, ChrW(13))
                    Assert.Equal("七人の侍 [白黒] [ドルビー]", main.TextBox4.Text)
                    Assert.Equal("黒澤 明", main.TextBox5.Text)
                    Assert.Equal("監督", main.TextBox6.Text)
@@ -69,7 +71,9 @@ Public Class FetchTests
     <Fact>
     Public Sub CdShowsCreatorsCreditsAndLabel()
         Ui.Run(Sub()
-                   Dim main As MainForm = Fetch("B00008KX8O")
+                   Dim main As MainForm = Start()
+                   main.TextBox1.Text = "B00008KX8O"
+                   main.DataDToolStripMenuItem.PerformClick()
                    Assert.Equal("佐藤 一郎 , 他", main.TextBox5.Text)
                    Assert.Equal("作曲", main.TextBox6.Text)
                    Assert.Equal("佐藤 一郎(作曲) , 高橋 二郎(作曲) , 田中 三郎(作・編曲) , 伊藤 四郎", main.TextBox16.Text)
@@ -84,6 +88,23 @@ Public Class FetchTests
                    main.Button8.PerformClick()
                End Sub)
         Assert.Equal("クレジット情報|佐藤 一郎(作曲) , 高橋 二郎(作曲) , 田中 三郎(作・編曲) , 伊藤 四郎", Ui.Shown.Single())
+    End Sub
+
+    <Fact>
+    Public Sub LinksOpenInTheConfiguredBrowserAndTheCodeLabelCopiesTheCode()
+        Global.Amazer.My.Settings.Browser = "user"
+        Global.Amazer.My.Settings.BrowserPath = "true"
+        Ui.Run(Sub()
+                   Dim main As MainForm = Start()
+                   main.Button4.PerformClick()
+                   main.TextBox1.Text = "4101010013"
+                   main.Button1.PerformClick()
+                   main.Button4.PerformClick()
+                   main.Button5.PerformClick()
+                   Ui.Raise(main.Label1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+                   Assert.Equal("4101010013", Clipboard.GetText())
+               End Sub)
+        Assert.Equal("注意|URLがありません", Ui.Shown.Single())
     End Sub
 
     <Fact>
@@ -197,6 +218,21 @@ Public Class FetchTests
                    Assert.Equal("こころ (新潮文庫)", main.TextBox4.Text)
                End Sub)
         Assert.Empty(Ui.Shown)
+    End Sub
+
+    <Fact>
+    Public Sub DropWindowClosesOnF5AndItsCloseButtonEndsTheProgramWhenAlwaysShown()
+        Ui.Run(Sub()
+                   Dim main As MainForm = Start()
+                   main.DropCheckToolStripMenuItem.PerformClick()
+                   Ui.Raise(Global.Amazer.My.MyProject.Forms.DropForm.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.F5))
+                   Assert.False(main.DropCheckToolStripMenuItem.Checked)
+                   Assert.False(Global.Amazer.My.Settings.DropCheck)
+                   Global.Amazer.My.Settings.alwaysDrop = True
+                   main.DropCheckToolStripMenuItem.PerformClick()
+                   Global.Amazer.My.MyProject.Forms.DropForm.Button1.PerformClick()
+                   Assert.True(main.IsDisposed)
+               End Sub)
     End Sub
 
     <Fact>

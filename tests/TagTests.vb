@@ -140,6 +140,42 @@ Public Class TagTests
     End Sub
 
     <Fact>
+    Public Sub SettingsPresetsAndAllChecksFillTheControlsAndCancelKeepsTheSettings()
+        Ui.OnDialog = Sub(dialog)
+                          Dim form As SettingsForm = DirectCast(dialog, SettingsForm)
+                          Ui.Raise(form.Button5, "OnClick", EventArgs.Empty)
+                          Assert.Equal({True, True, True, True, True, False, False}, {form.CheckBox1.Checked, form.CheckBox2.Checked, form.CheckBox3.Checked, form.CheckBox4.Checked, form.CheckBox5.Checked, form.CheckBox10.Checked, form.CheckBox11.Checked})
+                          form.ComboBox2.Text = "noimage_l.gif"
+                          Assert.Equal({"350", "560"}, {form.TextBox18.Text, form.TextBox19.Text})
+                          form.TextBox4.Text = "1"
+                          Ui.Raise(form.Button6, "OnClick", EventArgs.Empty)
+                          Assert.Equal({"585", "555"}, {form.TextBox4.Text, form.TextBox5.Text})
+                          form.Button2.PerformClick()
+                      End Sub
+        Ui.Run(Sub() Start().OptionOToolStripMenuItem.PerformClick())
+        Assert.False(Global.Amazer.My.Settings.check2)
+        Assert.Equal("noimage_m.gif", Global.Amazer.My.Settings.noImage_URL)
+    End Sub
+
+    <Fact>
+    Public Sub NewHtmlTemplateIsCreatedEmptyHandedToNotepadAndMadeCurrent()
+        Dim created As String = Path.Combine(folder, "templates", "new-test.html")
+        File.Delete(created)
+        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(folder, "..", "..", "..", "..", "stubs")) & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Ui.Answers.Enqueue("new-test.html")
+        Ui.Reply = DialogResult.Yes
+        Ui.Run(Sub()
+                   Dim main As MainForm = Start()
+                   main.TPNToolStripMenuItem.PerformClick()
+                   Assert.Equal("...new-test.html", main.TextBox27.Text)
+                   Assert.Equal(folder & "\templates\new-test.html", main._templatePath)
+               End Sub)
+        Assert.Equal(0, New FileInfo(created).Length)
+        Assert.StartsWith("設定|新規作成するファイルをテンプレートに設定しますか？", Ui.Shown.Last())
+        File.Delete(created)
+    End Sub
+
+    <Fact>
     Public Sub ReadmeIsFoundBesideTheProgram()
         Assert.True(File.Exists(Path.Combine(folder, "Readme.txt")))
         Ui.Run(Sub()

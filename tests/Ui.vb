@@ -70,6 +70,9 @@ Friend NotInheritable Class Ui
             If Not f.Modal Then Continue For
             If f.GetType().Assembly Is GetType(Amazer.MainForm).Assembly Then
                 If handled.Add(f) Then
+                    ' A dialog closed with Close is only hidden, and its next ShowDialog is a new one.
+                    RemoveHandler f.FormClosed, AddressOf Forget
+                    AddHandler f.FormClosed, AddressOf Forget
                     Dim action As Action(Of Form) = If(OnDialog, Sub(d) d.Close())
                     OnDialog = Nothing
                     f.BeginInvoke(New Action(
@@ -96,6 +99,10 @@ Friend NotInheritable Class Ui
                 If f.AcceptButton Is Nothing Then f.DialogResult = DialogResult.OK Else f.AcceptButton.PerformClick()
             End If
         Next
+    End Sub
+
+    Private Shared Sub Forget(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        handled.Remove(DirectCast(sender, Form))
     End Sub
 
     ' The box typed into: an InputBox's text box, or a file dialog's file name.

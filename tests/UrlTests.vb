@@ -36,6 +36,17 @@ Public Class UrlTests
     End Sub
 
     <Fact>
+    Public Sub UrlsDroppedOnTheWindowOrTheTagBoxGiveTheCode()
+        Ui.Run(Sub()
+                   Dim main As MainForm = Start()
+                   Ui.Raise(main, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "http://www.amazon.co.jp/dp/4101010013/"), 0, 0, 0, DragDropEffects.Link, DragDropEffects.Link))
+                   Assert.Equal("4101010013", main.TextBox1.Text)
+                   Ui.Raise(main.RichTextBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "http://www.amazon.co.jp/dp/B00005R23Y/"), 0, 0, 0, DragDropEffects.Link, DragDropEffects.Link))
+                   Assert.Equal("B00005R23Y", main.TextBox1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UrlMenuOffersTheClipboardAndFetchesWhenContinuousSearchIsOn()
         Global.Amazer.My.Settings.check1 = True
         Global.Amazer.My.Settings.awsAccesskey = "[default]"
