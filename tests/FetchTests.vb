@@ -2,13 +2,6 @@
 Public Class FetchTests
     Inherits ProgramTest
 
-    Private Shared Function Fetch(ByVal code As String) As MainForm
-        Dim main As MainForm = Start()
-        main.TextBox1.Text = code
-        main.Button1.PerformClick()
-        Return main
-    End Function
-
     Private Shared Function Yen(ByVal amount As Integer) As String
         Return amount.ToString("C")
     End Function

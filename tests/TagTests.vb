@@ -7,9 +7,7 @@ Public Class TagTests
     Private Shared ReadOnly folder As String = Path.GetDirectoryName(GetType(MainForm).Assembly.Location)
 
     Private Shared Function Tag(ByVal code As String) As MainForm
-        Dim main As MainForm = Start()
-        main.TextBox1.Text = code
-        main.Button1.PerformClick()
+        Dim main As MainForm = Fetch(code)
         main.Button3.PerformClick()
         Return main
     End Function

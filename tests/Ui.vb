@@ -148,6 +148,14 @@ Public MustInherit Class ProgramTest
         Return main
     End Function
 
+    ''' <summary>Starts the program and fetches a code with the データ取得 button.</summary>
+    Protected Shared Function Fetch(ByVal code As String) As Amazer.MainForm
+        Dim main As Amazer.MainForm = Start()
+        main.TextBox1.Text = code
+        main.Button1.PerformClick()
+        Return main
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui.Run(Sub()
                    For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
