@@ -41,7 +41,7 @@ Public Class DropForm
     End Sub
 
     Private Sub DropForm_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
-        TextBox1.Text = MainForm.ExtractAsinFromUrl(e.Data.GetData(DataFormats.Text).ToString)
+        TextBox1.Text = MainForm.ExtractAsinFromUrl(Convert.ToString(e.Data.GetData(DataFormats.Text)))
     End Sub
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown

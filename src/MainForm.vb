@@ -261,8 +261,9 @@ Public Class MainForm
         Else
             _templatePath = My.Settings.templatePath
         End If
-        ' Only the part from the last backslash is shown, so "C:\a\b.txt" becomes "...\b.txt".
-        TextBox27.Text = "..." + My.Settings.templatePath.Remove(0, My.Settings.templatePath.LastIndexOf("\"))
+        ' Only the part from the last backslash is shown, so "C:\a\b.txt" becomes "...\b.txt"; a
+        ' path without one is shown whole.
+        TextBox27.Text = "..." + My.Settings.templatePath.Remove(0, Math.Max(My.Settings.templatePath.LastIndexOf("\"), 0))
 
         ' Checking a button raises its CheckedChanged, which writes the same value back; any other
         ' stored number checks no button.
@@ -341,7 +342,7 @@ Public Class MainForm
 
     Private Sub MainForm_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
         Dim listDat As Object = e.Data.GetData(DataFormats.Text)
-        TextBox1.Text = ExtractAsinFromUrl(listDat.ToString)
+        TextBox1.Text = ExtractAsinFromUrl(Convert.ToString(listDat))
     End Sub
 
     'RichTextBox
@@ -357,7 +358,7 @@ Public Class MainForm
 
     Private Sub RichTextBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles RichTextBox1.DragDrop
         Dim listDat As Object = e.Data.GetData(DataFormats.Text)
-        TextBox1.Text = ExtractAsinFromUrl(listDat.ToString)
+        TextBox1.Text = ExtractAsinFromUrl(Convert.ToString(listDat))
     End Sub
 
     'メニュー処理
@@ -444,7 +445,7 @@ Public Class MainForm
             'テンプレートファイルをセットする
             _templatePath = ofdSelectTemplate.FileName
             My.Settings.templatePath = _templatePath
-            TextBox27.Text = "..." + _templatePath.Remove(0, My.Settings.templatePath.LastIndexOf("\"))
+            TextBox27.Text = "..." + _templatePath.Remove(0, Math.Max(My.Settings.templatePath.LastIndexOf("\"), 0))
         End If
     End Sub
 
@@ -624,7 +625,7 @@ Public Class MainForm
                 searchGenre = "appliances"
         End Select
 
-        BuildSearchUrl = "http://www.amazon.co.jp/gp/search?ie=UTF8&keywords=" + System.Uri.EscapeUriString(TextBox14.Text) + "&tag=YOUR_ASSOCIATE_TAG-22&index=" + searchGenre + "&linkCode=ur2&camp=247&creative=1211"
+        BuildSearchUrl = "http://www.amazon.co.jp/gp/search?ie=UTF8&keywords=" + System.Uri.EscapeDataString(TextBox14.Text) + "&tag=YOUR_ASSOCIATE_TAG-22&index=" + searchGenre + "&linkCode=ur2&camp=247&creative=1211"
     End Function
 
     Private Sub searchAmazon()
@@ -808,11 +809,12 @@ Public Class MainForm
             ' AssociateTag comes from the text box rather than the saved setting, so an edited ID
             ' applies to this request.
             Dim signedUrl As String = c.BuildSignedUrl("Operation=ItemLookup&ResponseGroup=Large&AssociateTag=" + TextBox2.Text + "&ContentType=text/xml&Page=1&Version=2011-08-01" + id)
-            Dim wc As New System.Net.WebClient
-            Dim streamObj As System.IO.Stream = wc.OpenRead(signedUrl)
-            Dim readerObj As System.IO.StreamReader = New System.IO.StreamReader(streamObj)
-            xmlcode = readerObj.ReadToEnd
-            readerObj.Close()
+            Using wc As New System.Net.WebClient
+                Dim streamObj As System.IO.Stream = wc.OpenRead(signedUrl)
+                Using readerObj As System.IO.StreamReader = New System.IO.StreamReader(streamObj)
+                    xmlcode = readerObj.ReadToEnd
+                End Using
+            End Using
 
         Catch ex As Exception
             ' Any failure while signing, connecting or reading lands here, with xmlcode still
@@ -821,22 +823,26 @@ Public Class MainForm
             Exit Sub
         End Try
 
-        ' The response counts as an error whenever the word "Errors" appears anywhere in the raw
+        ' The response counts as an error whenever an "<Errors>" tag appears anywhere in the raw
         ' text. This is a plain substring test, not an XML lookup.
         If xmlcode <> "" Then
-            If InStr(xmlcode, "Errors") = 0 Then
+            If InStr(xmlcode, "<Errors>") = 0 Then
 
                 Dim xml As New Xml.XmlDocument
                 ' With no resolver, LoadXml does not fetch external DTDs or entities.
                 xml.XmlResolver = Nothing
-                ' A parse failure only shows a message. Execution continues with an empty
-                ' document, and every getData call then yields "-".
+                ' A parse failure shows a message and ends the fetch with xmlcode cleared, so the
+                ' fields keep their values and no tag is generated from them.
                 Try
                     xml.LoadXml(xmlcode)
                 Catch ex As System.IO.FileNotFoundException
                     MessageBox.Show("データの取得に失敗しました", "失敗")
+                    xmlcode = ""
+                    Exit Sub
                 Catch ex As Xml.XmlException
                     MessageBox.Show(ex.ToString(), "エラーでござる")
+                    xmlcode = ""
+                    Exit Sub
                 End Try
 
                 '中身を代入
@@ -1062,7 +1068,7 @@ Public Class MainForm
                 ' binding name as it is.
                 If media = "DVD" Then
                     TextBox7.Text = "リージョン" + getData(xml, "RegionCode")
-                    If TextBox7.Text = "-" Then
+                    If TextBox7.Text = "リージョン-" Then
                         TextBox7.Text = "DVD"
                     End If
                 Else

@@ -285,12 +285,10 @@ Public Class SettingsForm
 
         My.Settings.disColor = ComboBox1.Text
         My.Settings.noImage_URL = ComboBox2.Text
-        ' Both boxes must hold whole numbers from -32768 to 32767. Empty or other text makes
-        ' CShort throw, and the settings below are not stored.
-        My.Settings.noImage_width = CShort(TextBox18.Text)
-        My.Settings.noImage_height = CShort(TextBox19.Text)
-        ' CInt throws the same way on empty or non-numeric size text.
-        My.Settings.sizeForm1 = New Size(CInt(TextBox4.Text), CInt(TextBox5.Text))
+        ' A size box left empty or holding text that is not a number keeps the stored size.
+        If IsNumeric(TextBox18.Text) Then My.Settings.noImage_width = CShort(TextBox18.Text)
+        If IsNumeric(TextBox19.Text) Then My.Settings.noImage_height = CShort(TextBox19.Text)
+        If IsNumeric(TextBox4.Text) And IsNumeric(TextBox5.Text) Then My.Settings.sizeForm1 = New Size(CInt(TextBox4.Text), CInt(TextBox5.Text))
         My.Settings.SearchBrowserPath = TextBox2.Text
         My.Settings.BrowserPath = TextBox3.Text
         My.Settings.awsAccesskey = TextBox6.Text
@@ -587,8 +585,8 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.templatePath = Replace_Plase_re_Str
             MainForm._templatePath = Replace_Plase_re_Str
             ' Keeps the last backslash and what follows, e.g. "C:\t\a.txt" shows "...\a.txt". A
-            ' path with no backslash gives a count of -1 and Remove throws.
-            MainForm.TextBox27.Text = "..." & Replace_Plase_re_Str.Remove(0, Replace_Plase_re_Str.LastIndexOf("\"))
+            ' path with no backslash is shown whole.
+            MainForm.TextBox27.Text = "..." & Replace_Plase_re_Str.Remove(0, Math.Max(Replace_Plase_re_Str.LastIndexOf("\"), 0))
 
             'イメージの選択
             Replace_Plase_re_ImageSize = Replace_Plase_re("1")
@@ -765,11 +763,12 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             Replace_Plase_re_SearchBrowser = Replace_Plase_re("21")
             My.Settings.SearchBrowser = Replace_Plase_re_SearchBrowser
 
-            ' Only "am" maps to its own entry. Any other stored value, "user" included, shows the
-            ' standard browser, while My.Settings keeps the file's value until OK saves what the
-            ' combo shows.
+            ' "am" and "user" map to their own entries; any other stored value shows the standard
+            ' browser, while My.Settings keeps the file's value until OK saves what the combo shows.
             If Replace_Plase_re_SearchBrowser = "am" Then
                 ComboBox4.Text = "アマザー用ブラウザ"
+            ElseIf Replace_Plase_re_SearchBrowser = "user" Then
+                ComboBox4.Text = "指定するブラウザ"
             Else
                 ComboBox4.Text = "標準のブラウザ"
             End If
@@ -836,6 +835,8 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
                 Replace_Plase_re_sizeForm1 = New Size(585, 555)
             End Try
             My.Settings.sizeForm1 = Replace_Plase_re_sizeForm1
+            TextBox4.Text = Replace_Plase_re_sizeForm1.Width
+            TextBox5.Text = Replace_Plase_re_sizeForm1.Height
 
             '' YenPercent を入力
             Try
@@ -925,6 +926,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
                 Replace_Plase_re_awsAccesskey = "[default]"
             End Try
             My.Settings.awsAccesskey = Replace_Plase_re_awsAccesskey
+            TextBox6.Text = Replace_Plase_re_awsAccesskey
 
             'awsSecretkey を入力
             Try
@@ -933,6 +935,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
                 Replace_Plase_re_awsSecretkey = "[default]"
             End Try
             My.Settings.awsSecretkey = Replace_Plase_re_awsSecretkey
+            TextBox7.Text = Replace_Plase_re_awsSecretkey
 
             'imageConfig を入力
             Try
@@ -950,6 +953,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
                 Replace_Plase_re_imageEnd = "_SL200_.jpg"
             End Try
             My.Settings.imageEnd = Replace_Plase_re_imageEnd
+            TextBox8.Text = Replace_Plase_re_imageEnd
 
             MainForm.LoadSettings()
 

@@ -34,21 +34,25 @@ Public Class VersionForm
     '新しいバージョンがないか確認する
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim strReader As String = ""
+        Dim ni As System.Version = Nothing
         'HTMLを読む
         Try
-            Dim hw As New Net.WebClient
-            Dim st As Stream = hw.OpenRead("http://amother-site.example/a_mother/newversion.txt")
-            Dim sr As New System.IO.StreamReader(st)
-            strReader = sr.ReadToEnd()
-            sr.Close()
+            Using hw As New Net.WebClient
+                Dim st As Stream = hw.OpenRead("http://amother-site.example/a_mother/newversion.txt")
+                Using sr As New System.IO.StreamReader(st)
+                    strReader = sr.ReadToEnd()
+                End Using
+            End Using
+            '文字列をVersionに変換する
+            ni = New System.Version(strReader)
         Catch ex As Exception
-            ' Any download failure shows this message and leaves without comparing versions.
+            ' A download failure, or text that is not a version number, shows this message and
+            ' leaves without comparing versions.
             MessageBox.Show("新バージョンの情報を受信できませんでした" + vbCrLf + "回線の接続やファイヤーウォールの設定に問題が無い場合は時間を置いて再度試してみてください", "接続エラー")
             Return
         End Try
-        '文字列をShortに変換する
-        Dim ni As Short = CShort(strReader.Replace(".", ""))
-        Dim oi As Short = CShort(version.Replace(".", ""))
+        ' Versions are compared part by part, so 1.10.0.0 is newer than 1.9.0.0.
+        Dim oi As System.Version = New System.Version(version)
         If ni > oi Then
             If strReader.EndsWith("0") Then
                 'スクリプトで吐き出したファイル末尾に改行も出力しているため、後ろ二文字を除く処理は不要になる

@@ -1,3 +1,5 @@
+Imports System.IO
+
 ''' <summary>J2 fetch through the API stand-in, J4 a code handed to the running window, J11 the drop window, J13 the version check.</summary>
 Public Class FetchTests
     Inherits ProgramTest
@@ -238,5 +240,22 @@ Public Class FetchTests
                       End Sub
         Ui.Run(Sub() Start().VersionAToolStripMenuItem.PerformClick())
         Assert.StartsWith("1.0.1がリリースされています|新バージョンがリリースされているようです", Ui.Shown.Single())
+    End Sub
+
+    <Fact>
+    Public Sub AVersionCheckAnsweredByAnErrorPageReportsTheFailure()
+        Dim served As String = Path.Combine(Path.GetDirectoryName(GetType(ApiStub.ApiServer).Assembly.Location), "newversion.txt")
+        Dim newest As String = File.ReadAllText(served)
+        File.WriteAllText(served, "<html>Service Unavailable</html>")
+        Try
+            Ui.OnDialog = Sub(version)
+                              Ui.Raise(DirectCast(version, VersionForm).LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(DirectCast(version, VersionForm).LinkLabel1.Links(0)))
+                              version.Close()
+                          End Sub
+            Ui.Run(Sub() Start().VersionAToolStripMenuItem.PerformClick())
+        Finally
+            File.WriteAllText(served, newest)
+        End Try
+        Assert.StartsWith("接続エラー|新バージョンの情報を受信できませんでした", Ui.Shown.Single())
     End Sub
 End Class

@@ -16,7 +16,7 @@ Public Class SigningTests
         Assert.Contains("&AssociateTag=a%281%29%2A~&", query)
         Assert.Contains("&b=x%20y&", query)
         Assert.Matches("&Timestamp=\d{4}-\d\d-\d\dT\d\d%3A\d\d%3A\d\dZ&", query)
-        Assert.StartsWith("http://ecs.amazonaws.jp/onca/xml?", url.Trim())
+        Assert.StartsWith("http://ecs.amazonaws.jp/onca/xml?", url)
 
         Dim signed As String = query.Substring(0, query.LastIndexOf("&Signature="))
         Dim expected As String = Convert.ToBase64String(New HMACSHA256(Encoding.UTF8.GetBytes("SECRETTEST")).ComputeHash(Encoding.UTF8.GetBytes("GET" & vbLf & "ecs.amazonaws.jp" & vbLf & "/onca/xml" & vbLf & signed)))

@@ -87,7 +87,7 @@ Public Class TagTests
     End Sub
 
     <Fact>
-    Public Sub ChooserListsTheShippedTemplateAndOkMakesItCurrent()
+    Public Sub ChooserOrFileDialogMakesTheShippedTemplateCurrent()
         Global.Amazer.My.Settings.templatePath = folder & "\templates\old.txt"
         Ui.OnDialog = Sub(chooser)
                           Dim form As SelectTemplateForm = DirectCast(chooser, SelectTemplateForm)
@@ -99,6 +99,10 @@ Public Class TagTests
                    main.Button6.PerformClick()
                    Assert.EndsWith("sample_template.txt", main.TextBox27.Text)
                    Assert.Equal(Global.Amazer.My.Settings.templatePath, main._templatePath)
+                   ' Mono's file dialog gives a path without backslashes, which is shown whole.
+                   Ui.Answers.Enqueue(Path.Combine(folder, "templates", "sample_template.txt"))
+                   main.TPSToolStripMenuItem.PerformClick()
+                   Assert.Equal("..." & Path.Combine(folder, "templates", "sample_template.txt"), main.TextBox27.Text)
                End Sub)
         Assert.True(File.Exists(Global.Amazer.My.Settings.templatePath))
         Assert.EndsWith("sample_template.txt", Global.Amazer.My.Settings.templatePath)
@@ -135,6 +139,35 @@ Public Class TagTests
         Assert.Equal(CByte(0), Global.Amazer.My.Settings.YenPercent)
         Assert.Equal({"設定のエクスポート", "エクスポート完了", "インポートするファイルを選択してください", "インポート完了"}, Ui.Shown.Select(Function(box) box.Substring(0, box.IndexOf("|"))).ToArray())
         File.Delete(Path.Combine(folder, "amazer-test.am"))
+    End Sub
+
+    <Fact>
+    Public Sub ImportedSettingsFillTheDialogAndOkKeepsThemAndAnEmptyBox()
+        ' Fields 0 to 38 as an export writes them: an empty template path, the user's search
+        ' browser, the start-up size 700x600, another key pair and image suffix.
+        Dim fields As String() = {"", "2", "False", "False", "False", "False", "False", "False", "Red", "False", "False", "False", "True", "noimage_m.gif", "100", "160", "0", "100", "100", "532", "439", "user", "False", "0", "False", "1", "700", "600", "1", "0", "/usr/bin/true", "default", "", "False", "False", "IMPORTEDKEY", "IMPORTEDSECRET", "True", "_SL100_.jpg"}
+        Dim file As String = Path.Combine(folder, "amazer-import.am")
+        System.IO.File.WriteAllText(file, "imported-22" & String.Concat(fields.Select(Function(f, i) "(*^_^*)" & i & "&" & f)) & "(*^_^*)39&")
+        Ui.Answers.Enqueue(file)
+        Ui.OnDialog = Sub(dialog)
+                          Dim form As SettingsForm = DirectCast(dialog, SettingsForm)
+                          form.Button3.PerformClick()
+                          Assert.Equal({"700", "600", "IMPORTEDKEY", "IMPORTEDSECRET", "_SL100_.jpg", "指定するブラウザ"}, {form.TextBox4.Text, form.TextBox5.Text, form.TextBox6.Text, form.TextBox7.Text, form.TextBox8.Text, form.ComboBox4.Text})
+                          form.TextBox18.Text = ""
+                          form.Button1.PerformClick()
+                      End Sub
+        Ui.Run(Sub()
+                   Dim main As MainForm = Start()
+                   main.OptionOToolStripMenuItem.PerformClick()
+                   Assert.Equal("...", main.TextBox27.Text)
+               End Sub)
+        System.IO.File.Delete(file)
+        Dim stored = Global.Amazer.My.Settings
+        Assert.Equal({"IMPORTEDKEY", "IMPORTEDSECRET", "_SL100_.jpg", "user"}, {stored.awsAccesskey, stored.awsSecretkey, stored.imageEnd, stored.SearchBrowser})
+        Assert.Equal(New Drawing.Size(700, 600), stored.sizeForm1)
+        Assert.Equal(CShort(100), stored.noImage_width)
+        Assert.Equal(CByte(1), stored.loadSize)
+        Assert.Equal("インポート完了|設定を読み込んで適用しました", Ui.Shown.Last())
     End Sub
 
     <Fact>

@@ -47,6 +47,19 @@ Public Class UrlTests
     End Sub
 
     <Fact>
+    Public Sub FilesDroppedOnTheWindowTheTagBoxOrTheDropWindowAreRefusedWithAMessage()
+        Dim dropped As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {"/tmp/a.txt"}), 0, 0, 0, DragDropEffects.Link, DragDropEffects.Link)
+        Ui.Run(Sub()
+                   Dim main As MainForm = Start()
+                   main.TextBox1.Text = "4101010013"
+                   Ui.Raise(main, "OnDragDrop", dropped)
+                   Ui.Raise(main.RichTextBox1, "OnDragDrop", dropped)
+                   Ui.Raise(Global.Amazer.My.MyProject.Forms.DropForm, "OnDragDrop", dropped)
+               End Sub)
+        Assert.Equal({"違います", "違います", "違います"}, Ui.Shown.Select(Function(box) box.Substring(0, box.IndexOf("|"))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub UrlMenuOffersTheClipboardAndFetchesWhenContinuousSearchIsOn()
         Global.Amazer.My.Settings.check1 = True
         Global.Amazer.My.Settings.awsAccesskey = "[default]"

@@ -128,7 +128,7 @@ Namespace AmazonProductAdvtApi
             Dim builder3 As New StringBuilder()
             ' Base64 output can contain '+', '/' and '=', so the signature is percent-encoded. It
             ' is appended last because it is not part of the signed query.
-            builder3.Append(" http://").Append(Me.m_requestDestinationServer).Append(ServicePath).Append("?").Append(canonicalizedQueryString).Append("&Signature=").Append(Me.PercentEncodeRfc3986(base64))
+            builder3.Append("http://").Append(Me.m_requestDestinationServer).Append(ServicePath).Append("?").Append(canonicalizedQueryString).Append("&Signature=").Append(Me.PercentEncodeRfc3986(base64))
 
 
             Return builder3.ToString()
