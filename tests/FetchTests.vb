@@ -249,8 +249,9 @@ Public Class FetchTests
         File.WriteAllText(served, "<html>Service Unavailable</html>")
         Try
             Ui.OnDialog = Sub(version)
-                              Ui.Raise(DirectCast(version, VersionForm).LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(DirectCast(version, VersionForm).LinkLabel1.Links(0)))
-                              version.Close()
+                              Dim form As VersionForm = DirectCast(version, VersionForm)
+                              Ui.Raise(form.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(form.LinkLabel1.Links(0)))
+                              form.Close()
                           End Sub
             Ui.Run(Sub() Start().VersionAToolStripMenuItem.PerformClick())
         Finally

@@ -51,7 +51,6 @@ Public Class UrlTests
         Dim dropped As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {"/tmp/a.txt"}), 0, 0, 0, DragDropEffects.Link, DragDropEffects.Link)
         Ui.Run(Sub()
                    Dim main As MainForm = Start()
-                   main.TextBox1.Text = "4101010013"
                    Ui.Raise(main, "OnDragDrop", dropped)
                    Ui.Raise(main.RichTextBox1, "OnDragDrop", dropped)
                    Ui.Raise(Global.Amazer.My.MyProject.Forms.DropForm, "OnDragDrop", dropped)
