@@ -11,10 +11,10 @@ Public Class MainForm
     ''' empty.
     ''' </summary>
     Dim xmlcode As String = ""                  'xml文字列
-    Dim cCompany As String = ""                 '曲目
-    Dim cCredit As String = ""                  '参加アーティスト
-    Dim cCreator As String = ""                 '出演者
-    Dim cRelease As String = ""                 'EAN
+    Dim trackList As String = ""                '曲目
+    Dim artistList As String = ""               '参加アーティスト
+    Dim actorList As String = ""                '出演者
+    Dim ean As String = ""                      'EAN
     ''' <summary>
     ''' Holds the code from the last parsed response, used to skip a repeat fetch and to fill
     ''' {ISBN/ASINコード}.
@@ -846,18 +846,18 @@ Public Class MainForm
                 End Try
 
                 '中身を代入
-                cCreator = ""
+                actorList = ""
                 ' These are cleared on every fetch so that a product without actors, artists or
                 ' tracks does not inherit the previous product's lists.
-                cCredit = ""
-                cCompany = ""
+                artistList = ""
+                trackList = ""
 
                 ' The response's ASIN replaces the typed code, so a 13-digit ISBN entry ends up
                 ' showing the ASIN. _asinCode is what ExtractAsinFromUrl compares against and what
                 ' {ISBN/ASINコード} inserts.
                 TextBox1.Text = getData(xml, "ASIN")
                 _asinCode = TextBox1.Text
-                cRelease = getData(xml, "EAN")
+                ean = getData(xml, "EAN")
                 TextBox4.Text = getData(xml, "Title")
                 ' Each Format element is appended in brackets: formats X and Y turn "Title" into
                 ' "Title [X] [Y]".
@@ -890,7 +890,7 @@ Public Class MainForm
                         ' separator. LastIndexOf(",") finds its comma, and removing 3 characters
                         ' from one place before it drops " , ". "A , B , " becomes "A , B". The
                         ' same trim is used for artists, tracks and credits.
-                        cCreator = act.Remove(act.LastIndexOf(",") - 1, 3)
+                        actorList = act.Remove(act.LastIndexOf(",") - 1, 3)
                     End If
                 End If
 
@@ -904,7 +904,7 @@ Public Class MainForm
                         For cnt = 0 To arts.Count - 1
                             art += arts(cnt).InnerText + " , "
                         Next
-                        cCredit = art.Remove(art.LastIndexOf(",") - 1, 3)
+                        artistList = art.Remove(art.LastIndexOf(",") - 1, 3)
                     End If
 
                     '曲目
@@ -939,7 +939,7 @@ Public Class MainForm
                                 tra = tra + trackname + " , "
                             End If
                         Next
-                        cCompany = tra.Remove(tra.LastIndexOf(",") - 1, 3)
+                        trackList = tra.Remove(tra.LastIndexOf(",") - 1, 3)
                     End If
                 End If
 
@@ -1567,9 +1567,9 @@ Public Class MainForm
             ' becomes "<br />", so "A , B" becomes "A<br />B". The author fallback is the same in
             ' both cases.
             readtext = readtext.Replace("{クレジット}", TextBox16.Text)
-            readtext = readtext.Replace("{出演者}", cCreator)
-            readtext = readtext.Replace("{参加アーティスト}", cCredit)
-            readtext = readtext.Replace("{曲目}", cCompany)
+            readtext = readtext.Replace("{出演者}", actorList)
+            readtext = readtext.Replace("{参加アーティスト}", artistList)
+            readtext = readtext.Replace("{曲目}", trackList)
 
             If TextBox16.Text <> "-" Then
                 readtext = readtext.Replace("{クレジットまたは作者}", TextBox16.Text)
@@ -1579,9 +1579,9 @@ Public Class MainForm
 
         Else
             readtext = readtext.Replace("{クレジット}", TextBox16.Text.Replace(" , ", "<br />"))
-            readtext = readtext.Replace("{出演者}", cCreator.Replace(" , ", "<br />"))
-            readtext = readtext.Replace("{参加アーティスト}", cCredit.Replace(" , ", "<br />"))
-            readtext = readtext.Replace("{曲目}", cCompany.Replace(" , ", "<br />"))
+            readtext = readtext.Replace("{出演者}", actorList.Replace(" , ", "<br />"))
+            readtext = readtext.Replace("{参加アーティスト}", artistList.Replace(" , ", "<br />"))
+            readtext = readtext.Replace("{曲目}", trackList.Replace(" , ", "<br />"))
 
             If TextBox16.Text <> "-" Then
                 readtext = readtext.Replace("{クレジットまたは作者}", TextBox16.Text.Replace(" , ", "<br />"))
@@ -1617,7 +1617,7 @@ Public Class MainForm
         readtext = readtext.Replace("{ポイント}", TextBox3.Text)
         readtext = readtext.Replace("{ポイント率}", TextBox11.Text)
         readtext = readtext.Replace("{ISBN/ASINコード}", _asinCode)
-        readtext = readtext.Replace("{EAN}", cRelease)
+        readtext = readtext.Replace("{EAN}", ean)
         ' The date is the first ten characters of the culture's date-and-time string. That is the
         ' whole date only when the short date is ten characters long, as in yyyy/MM/dd.
         readtext = readtext.Replace("{今日の日付}", Date.Now.Date.ToString.Substring(0, 10))
