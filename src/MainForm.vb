@@ -532,7 +532,6 @@ Public Class MainForm
         If browser = "user" Then
             Dim br As String = filepath_browser
             If br Is Nothing Then br = ""
-            If br Is Nothing Then br = ""
             Process.Start(br, "http://support.example/amazer/help/")
         Else
             Process.Start("http://support.example/amazer/help/")
@@ -648,14 +647,13 @@ Public Class MainForm
         Else
             Dim br As String = searchpath
             If br Is Nothing Then br = ""
-            If br Is Nothing Then br = ""
             Process.Start(br, BuildSearchUrl)
         End If
 
     End Sub
 
     Private Sub TextBox14_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox14.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             searchAmazon()
         End If
@@ -677,7 +675,7 @@ Public Class MainForm
 
     '検索ウインドウ
     Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             searchAmazon()
         End If
@@ -770,14 +768,14 @@ Public Class MainForm
         ' upper-cased, so " ｂ００-abc" becomes "B00ABC". xmlcode is already cleared, so a rejected
         ' entry also blocks tag generation until the next fetch returns data.
         If TextBox1.Text = "" Then
-            Dim mes3 As DialogResult = MessageBox.Show("ASINコードを入力してください", "注意", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            If mes3 = Windows.Forms.DialogResult.OK Then
+            Dim result As DialogResult = MessageBox.Show("ASINコードを入力してください", "注意", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If result = Windows.Forms.DialogResult.OK Then
                 TextBox1.Focus()
             End If
             Exit Sub
         ElseIf TextBox1.Text.Length <> 10 And TextBox1.Text.Length <> 13 Then
-            Dim mes3 As DialogResult = MessageBox.Show("ISBN/ASINコードは10桁か13桁の英数字です" + vbCr + "正確に入力してください", "注意", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            If mes3 = Windows.Forms.DialogResult.OK Then
+            Dim result As DialogResult = MessageBox.Show("ISBN/ASINコードは10桁か13桁の英数字です" + vbCr + "正確に入力してください", "注意", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If result = Windows.Forms.DialogResult.OK Then
                 TextBox1.Focus()
             End If
             Exit Sub
@@ -957,17 +955,17 @@ Public Class MainForm
                     Dim creators As Xml.XmlNodeList
                     creators = xml.GetElementsByTagName("Creator")
                     Dim pel As Xml.XmlElement = creators(0)
-                    Dim roll As String = pel.GetAttribute("Role")
+                    Dim role As String = pel.GetAttribute("Role")
                     TextBox5.Text = pel.InnerText
-                    TextBox6.Text = roll
+                    TextBox6.Text = role
 
                     ' For Creators, ", 他" is added only when the second Creator has the same Role
                     ' as the first and the name contains neither fragment tested below.
                     If xml.GetElementsByTagName("Creator").Count > 1 Then
                         '他もcreatorなら
                         Dim pel1 As Xml.XmlElement = creators(1)
-                        Dim roll1 As String = pel1.GetAttribute("Role")
-                        If roll = roll1 Then
+                        Dim role1 As String = pel1.GetAttribute("Role")
+                        If role = role1 Then
                             If Not TextBox5.Text.IndexOf("ントラ") > -1 And Not TextBox5.Text.IndexOf("ムニバス") > -1 Then
                                 TextBox5.Text = TextBox5.Text + " , 他"
                             End If
@@ -1046,9 +1044,9 @@ Public Class MainForm
 
                         Dim pel As Xml.XmlElement = creditt(cnt_c)
                         Dim name As String = pel.InnerText
-                        Dim roll As String = pel.GetAttribute("Role")
-                        If roll <> "" Then
-                            creamei = creamei + name + "(" + roll + ") , "
+                        Dim role As String = pel.GetAttribute("Role")
+                        If role <> "" Then
+                            creamei = creamei + name + "(" + role + ") , "
                         Else
                             creamei = creamei + name + " , "
                         End If
@@ -1148,32 +1146,32 @@ Public Class MainForm
                         End Select
                         Dim urllist As Xml.XmlNodeList
                         urllist = xml.GetElementsByTagName("URL")
-                        Dim cnt3 As Integer = 0
+                        Dim cnt_u As Integer = 0
                         Dim widthlist As Xml.XmlNodeList
-                        Dim cnt5 As Integer
+                        Dim cnt_w As Integer
                         Dim heightlist As Xml.XmlNodeList
-                        Dim cnt7 As Integer
+                        Dim cnt_h As Integer
 
                         ' The first URL, Width and Height under an element of the chosen size are
                         ' taken in document order; the three searches are independent of each
                         ' other.
-                        For cnt3 = 0 To urllist.Count - 1
-                            If urllist(cnt3).ParentNode.Name = tag Then
-                                TextBox17.Text = urllist(cnt3).InnerText
+                        For cnt_u = 0 To urllist.Count - 1
+                            If urllist(cnt_u).ParentNode.Name = tag Then
+                                TextBox17.Text = urllist(cnt_u).InnerText
                                 Exit For
                             End If
                         Next
                         widthlist = xml.GetElementsByTagName("Width")
-                        For cnt5 = 0 To widthlist.Count - 1
-                            If widthlist(cnt5).ParentNode.Name = tag Then
-                                TextBox18.Text = widthlist(cnt5).InnerText
+                        For cnt_w = 0 To widthlist.Count - 1
+                            If widthlist(cnt_w).ParentNode.Name = tag Then
+                                TextBox18.Text = widthlist(cnt_w).InnerText
                                 Exit For
                             End If
                         Next
                         heightlist = xml.GetElementsByTagName("Height")
-                        For cnt7 = 0 To heightlist.Count - 1
-                            If heightlist(cnt7).ParentNode.Name = tag Then
-                                TextBox19.Text = heightlist(cnt7).InnerText
+                        For cnt_h = 0 To heightlist.Count - 1
+                            If heightlist(cnt_h).ParentNode.Name = tag Then
+                                TextBox19.Text = heightlist(cnt_h).InnerText
                                 Exit For
                             End If
                         Next
@@ -1292,7 +1290,6 @@ Public Class MainForm
                 '円表記からの記号抜き出し
                 If ryengaku = 0 Then
                     '定価
-                    TextBox8.Text = TextBox8.Text.Replace("¥", "")
                     ' When ryengaku is 0, currency signs and the percent sign are removed and bare
                     ' numbers are left. "-" values pass through unchanged and still mean "no
                     ' value" later.
@@ -1300,10 +1297,8 @@ Public Class MainForm
                     TextBox8.Text = Trim(TextBox8.Text.Replace("￥", ""))
                     '売価
                     TextBox22.Text = TextBox22.Text.Replace("¥", "")
-                    TextBox22.Text = TextBox22.Text.Replace("¥", "")
                     TextBox22.Text = Trim(TextBox22.Text.Replace("￥", ""))
                     '中古価格
-                    TextBox29.Text = TextBox29.Text.Replace("¥", "")
                     TextBox29.Text = TextBox29.Text.Replace("¥", "")
                     TextBox29.Text = Trim(TextBox29.Text.Replace("￥", ""))
                     '値引き率
@@ -1458,7 +1453,7 @@ Public Class MainForm
 
     'ASIN欄にてEnter
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             Button1.PerformClick()
         End If
@@ -1477,11 +1472,7 @@ Public Class MainForm
             If browser = "user" Then
                 Dim browsertxt As String = filepath_browser
                 If browsertxt Is Nothing Then browsertxt = ""
-                If browsertxt Is Nothing Then browsertxt = ""
-                Dim urltxt As String = TextBox10.Text
-                If urltxt Is Nothing Then urltxt = ""
-                If urltxt Is Nothing Then urltxt = ""
-                Process.Start(browsertxt, urltxt)
+                Process.Start(browsertxt, TextBox10.Text)
             Else
                 Process.Start(TextBox10.Text)
             End If
@@ -1495,11 +1486,7 @@ Public Class MainForm
             If browser = "user" Then
                 Dim browsertxt As String = filepath_browser
                 If browsertxt Is Nothing Then browsertxt = ""
-                If browsertxt Is Nothing Then browsertxt = ""
-                Dim urltxt As String = TextBox17.Text
-                If urltxt Is Nothing Then urltxt = ""
-                If urltxt Is Nothing Then urltxt = ""
-                Process.Start(browsertxt, urltxt)
+                Process.Start(browsertxt, TextBox17.Text)
             Else
                 Process.Start(TextBox17.Text)
             End If
@@ -1534,10 +1521,9 @@ Public Class MainForm
         End If
 
         RichTextBox1.Text = ""
-        Dim readfile As String = _templatePath
         ' The template is read line by line through VB file number 1, which must not be open
         ' elsewhere at the same time.
-        FileOpen(1, readfile, OpenMode.Input, OpenAccess.Read, OpenShare.Default)
+        FileOpen(1, _templatePath, OpenMode.Input, OpenAccess.Read, OpenShare.Default)
         Dim ree As String
         While Not EOF(1)
             ree = LineInput(1)
@@ -1639,7 +1625,7 @@ Public Class MainForm
 
         If TextBox18.Text = "×" Then
             If noimage = True Then
-                readtext = readtext.Replace("{画像幅}", CType(noimage_w, Integer))
+                readtext = readtext.Replace("{画像幅}", noimage_w)
             Else
                 readtext = readtext.Replace("{画像幅}", "")
             End If
@@ -1649,7 +1635,7 @@ Public Class MainForm
 
         If TextBox19.Text = "×" Then
             If noimage = True Then
-                readtext = readtext.Replace("{画像高さ}", CType(noimage_h, Integer))
+                readtext = readtext.Replace("{画像高さ}", noimage_h)
             Else
                 readtext = readtext.Replace("{画像高さ}", "")
             End If
@@ -1665,18 +1651,18 @@ Public Class MainForm
             ElseIf TextBox21.Text = "-" Then
                 readtext = readtext.Replace("{売価}", TextBox22.Text)
             Else
-                readtext = readtext.Replace("{売価}", "<font color=" + Chr(34) + discolor + Chr(34) + ">" + TextBox22.Text + "</font>")
+                readtext = readtext.Replace("{売価}", "<font color=" + ControlChars.Quote + discolor + ControlChars.Quote + ">" + TextBox22.Text + "</font>")
             End If
 
             If TextBox21.Text = "-" Then
                 readtext = readtext.Replace("{値引き額}", "")
             Else
-                readtext = readtext.Replace("{値引き額}", "<font color=" + Chr(34) + discolor + Chr(34) + ">" + TextBox21.Text + "</font>")
+                readtext = readtext.Replace("{値引き額}", "<font color=" + ControlChars.Quote + discolor + ControlChars.Quote + ">" + TextBox21.Text + "</font>")
             End If
             If TextBox20.Text = "-" Then
                 readtext = readtext.Replace("{値引き率}", "")
             Else
-                readtext = readtext.Replace("{値引き率}", "<font color=" + Chr(34) + discolor + Chr(34) + ">" + TextBox20.Text + "</font>")
+                readtext = readtext.Replace("{値引き率}", "<font color=" + ControlChars.Quote + discolor + ControlChars.Quote + ">" + TextBox20.Text + "</font>")
             End If
         Else
             If TextBox22.Text = "-" Then
@@ -1698,7 +1684,6 @@ Public Class MainForm
         End If
 
         'タグ表示
-        readtext = readtext.Replace("\", "&yen;")
         ' Every backslash in the finished text becomes "&yen;", including backslashes that come
         ' from the template.
         readtext = readtext.Replace("\", "&yen;")
@@ -1718,7 +1703,7 @@ Public Class MainForm
         ' A quoted URL turns red. The lines below switch back to blue when the closing quote
         ' follows one of the listed endings; a URL with any other ending stays red up to the next
         ' ">".
-        mytext = Replace(mytext, Chr(34) + "http", "\cf2 " + Chr(34) + "http")
+        mytext = Replace(mytext, ControlChars.Quote + "http", "\cf2 " + ControlChars.Quote + "http")
         mytext = Replace(mytext, ".jpg" + """", ".jpg" + """" + "\cf0\cf1 ")
         mytext = Replace(mytext, ".gif" + """", ".gif" + """" + "\cf0\cf1 ")
         mytext = Replace(mytext, ".png" + """", ".png" + """" + "\cf0\cf1 ")
@@ -1765,8 +1750,8 @@ Public Class MainForm
 
     'プレビュー
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        Dim accordion1 As String = ""
-        Dim accordion2 As String = ""
+        Dim previewHeader As String = ""
+        Dim previewFooter As String = ""
 
         ' A .txt template is wrapped between preview1.txt and preview2.txt. Any other template is
         ' written as is, so it must already be a full page.
@@ -1774,26 +1759,25 @@ Public Class MainForm
             If System.IO.File.Exists(filepath + "\preview\preview1.txt") Then
                 If System.IO.File.Exists(filepath + "\preview\preview2.txt") Then
                     Dim sr1 As New System.IO.StreamReader(filepath + "\preview\preview1.txt")
-                    accordion1 = sr1.ReadToEnd()
+                    previewHeader = sr1.ReadToEnd()
                     sr1.Close()
                     Dim sr2 As New System.IO.StreamReader(filepath + "\preview\preview2.txt")
-                    accordion2 = sr2.ReadToEnd()
+                    previewFooter = sr2.ReadToEnd()
                     sr2.Close()
                     ' CreateText followed by Close truncates the file before it is reopened for
                     ' writing.
                     System.IO.File.CreateText(filepath + "\preview\preview.html").Close()
-                    Dim Preview_fs As System.IO.FileStream = System.IO.File.OpenWrite(filepath + "\preview\preview.html")
+                    Dim previewStream As System.IO.FileStream = System.IO.File.OpenWrite(filepath + "\preview\preview.html")
                     ' A StreamWriter over a stream writes UTF-8 without a byte order mark.
-                    Dim Previsw_sw As New System.IO.StreamWriter(Preview_fs)
-                    Previsw_sw.WriteLine(accordion1 + RichTextBox1.Text + accordion2)
-                    Previsw_sw.Flush()
-                    Previsw_sw.Close()
+                    Dim previewWriter As New System.IO.StreamWriter(previewStream)
+                    previewWriter.WriteLine(previewHeader + RichTextBox1.Text + previewFooter)
+                    previewWriter.Flush()
+                    previewWriter.Close()
 
                     If My.Settings.Browser = "default" Then
                         Process.Start(filepath + "\preview\preview.html")
                     Else
                         Dim br As String = My.Settings.BrowserPath
-                        If br Is Nothing Then br = ""
                         If br Is Nothing Then br = ""
 
                         ' The path is quoted so that a folder with spaces reaches the browser as
@@ -1808,18 +1792,17 @@ Public Class MainForm
             End If
         Else
             System.IO.File.CreateText(filepath + "\preview\preview.html").Close()
-            Dim Preview_fs As System.IO.FileStream = System.IO.File.OpenWrite(filepath + "\preview\preview.html")
-            Dim Previsw_sw As New System.IO.StreamWriter(Preview_fs)
+            Dim previewStream As System.IO.FileStream = System.IO.File.OpenWrite(filepath + "\preview\preview.html")
+            Dim previewWriter As New System.IO.StreamWriter(previewStream)
             ' The file was just truncated, so seeking to the end lands at position 0.
-            Previsw_sw.BaseStream.Seek(0, System.IO.SeekOrigin.End)
-            Previsw_sw.WriteLine(RichTextBox1.Text)
-            Previsw_sw.Flush()
-            Previsw_sw.Close()
+            previewWriter.BaseStream.Seek(0, System.IO.SeekOrigin.End)
+            previewWriter.WriteLine(RichTextBox1.Text)
+            previewWriter.Flush()
+            previewWriter.Close()
             If My.Settings.Browser = "default" Then
                 Process.Start(filepath + "\preview\preview.html")
             Else
                 Dim br As String = My.Settings.BrowserPath
-                If br Is Nothing Then br = ""
                 If br Is Nothing Then br = ""
                 Process.Start(br, """" + filepath + "\preview\preview.html" + """")
             End If
