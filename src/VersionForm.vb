@@ -4,7 +4,7 @@ Imports System.Net
 Public Class VersionForm
 
     Private version As String = ""
-    Private Sub FormVersion_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub VersionForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         version = System.Windows.Forms.Application.ProductVersion
         If version.EndsWith("0") Then
             Label1.Text = "バージョンは " + version.Remove(5, 2) + " です"
@@ -19,32 +19,27 @@ Public Class VersionForm
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click
         If My.Settings.Browser = "user" Then
             ' With the user browser setting, the URL is passed as an argument to the configured
-            ' program, and a missing path becomes an empty file name. Using disposes the returned
-            ' Process, which may be Nothing.
-            Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start(If(My.Settings.BrowserPath, ""), "http://amother-site.example/a_mother/")
-
-            End Using
+            ' program, and a missing path becomes an empty file name.
+            System.Diagnostics.Process.Start(If(My.Settings.BrowserPath, ""), "http://amother-site.example/a_mother/")
         Else
-            Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start("http://amother-site.example/a_mother/")
-
-            End Using
+            System.Diagnostics.Process.Start("http://amother-site.example/a_mother/")
         End If
     End Sub
 
     '新しいバージョンがないか確認する
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim strReader As String = ""
-        Dim ni As System.Version = Nothing
+        Dim newVersionText As String = ""
+        Dim newVersion As System.Version = Nothing
         'HTMLを読む
         Try
-            Using hw As New Net.WebClient
-                Dim st As Stream = hw.OpenRead("http://amother-site.example/a_mother/newversion.txt")
+            Using client As New Net.WebClient
+                Dim st As Stream = client.OpenRead("http://amother-site.example/a_mother/newversion.txt")
                 Using sr As New System.IO.StreamReader(st)
-                    strReader = sr.ReadToEnd()
+                    newVersionText = sr.ReadToEnd()
                 End Using
             End Using
             '文字列をVersionに変換する
-            ni = New System.Version(strReader)
+            newVersion = New System.Version(newVersionText)
         Catch ex As Exception
             ' A download failure, or text that is not a version number, shows this message and
             ' leaves without comparing versions.
@@ -52,21 +47,19 @@ Public Class VersionForm
             Return
         End Try
         ' Versions are compared part by part, so 1.10.0.0 is newer than 1.9.0.0.
-        Dim oi As System.Version = New System.Version(version)
-        If ni > oi Then
-            If strReader.EndsWith("0") Then
+        Dim currentVersion As System.Version = New System.Version(version)
+        If newVersion > currentVersion Then
+            If newVersionText.EndsWith("0") Then
                 'スクリプトで吐き出したファイル末尾に改行も出力しているため、後ろ二文字を除く処理は不要になる
-                strReader = strReader.Substring(0, 5)
+                newVersionText = newVersionText.Substring(0, 5)
             End If
-            Dim result As DialogResult = MessageBox.Show("新バージョンがリリースされているようです" + vbCrLf + "ダウンロードページを確認しますか？", strReader + "がリリースされています", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk)
+            Dim result As DialogResult = MessageBox.Show("新バージョンがリリースされているようです" + vbCrLf + "ダウンロードページを確認しますか？", newVersionText + "がリリースされています", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk)
             If result = DialogResult.Yes Then
                 'ブラウザを起動する
                 If My.Settings.Browser = "user" Then
-                    Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start(If(My.Settings.BrowserPath, ""), "http://amother-site.example/a_mother/about.html#a6")
-                    End Using
+                    System.Diagnostics.Process.Start(If(My.Settings.BrowserPath, ""), "http://amother-site.example/a_mother/about.html#a6")
                 Else
-                    Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start("http://amother-site.example/a_mother/about.html#a6")
-                    End Using
+                    System.Diagnostics.Process.Start("http://amother-site.example/a_mother/about.html#a6")
                 End If
             Else
                 Return
@@ -82,11 +75,9 @@ Public Class VersionForm
     'バグ報告フォームをブラウザで開く
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         If My.Settings.Browser = "user" Then
-            Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start(If(My.Settings.BrowserPath, ""), "http://amother-site.example/a_mother/mail.html")
-            End Using
+            System.Diagnostics.Process.Start(If(My.Settings.BrowserPath, ""), "http://amother-site.example/a_mother/mail.html")
         Else
-            Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start("http://amother-site.example/a_mother/mail.html")
-            End Using
+            System.Diagnostics.Process.Start("http://amother-site.example/a_mother/mail.html")
         End If
     End Sub
 
@@ -96,7 +87,7 @@ Public Class VersionForm
     End Sub
 
     'フォームをクリックすると
-    Private Sub FormVersion_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseClick
+    Private Sub VersionForm_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseClick
         ' The form has no border, so clicking its background is one of the ways to close it.
         Me.Close()
     End Sub
