@@ -5,12 +5,12 @@
 Public Class SettingsForm
 
     'インポートした設定ファイルの内容
-    Dim temp As String = ""
+    Dim importedText As String = ""
 
     ''*****************************************************************
     '' フォームのロード
     ''*****************************************************************
-    Private Sub SubForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SettingsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TextBox1.Text = My.Settings.amazonID
         ComboBox1.Text = My.Settings.disColor
@@ -416,7 +416,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         MainForm.LoadSettings()
 
         ' The associate ID comes before marker 0, and every later value is followed by the next
-        ' marker. The value after marker k is therefore read back with Replace_Plase_re(k). Import
+        ' marker. The value after marker k is therefore read back with ImportedField(k). Import
         ' reads them in this same order, so a new field must go at the end with a new closing
         ' marker after it. Booleans are written as "True" or "False". Field 7 is the main menu
         ' item's check state. templatePath, the image size, SearchPage and the sizeForm5/sizeForm4
@@ -474,10 +474,9 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         Dim Sw2 As System.IO.StreamWriter = New System.IO.StreamWriter(Fs)
         ' The file was just emptied, so the end is position zero.
         Sw2.BaseStream.Seek(0, System.IO.SeekOrigin.End)
-        Dim aaa As String = ExportStr
         ' WriteLine adds a line break after the last marker, and parsing ignores anything after
         ' it.
-        Sw2.WriteLine(aaa)
+        Sw2.WriteLine(ExportStr)
         'バッファをフラッシュ
         Sw2.Flush()
         Sw2.Close()
@@ -489,9 +488,9 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
     ''*****************************************************************
     '' 設定ファイルの記述を解析して条件を返す
     ''*****************************************************************
-    Private Function Replace_Plase_re(ByVal Find As String) As String
+    Private Function ImportedField(ByVal Find As String) As String
         Dim pass As String = ""
-        ' Each field sits between its own marker and the next one. With temp
+        ' Each field sits between its own marker and the next one. With importedText
         ' "id(*^_^*)0&C:\t\a.txt(*^_^*)1&...", Find "0" returns "C:\t\a.txt". The trailing "&"
         ' keeps "(*^_^*)1&" from matching inside "(*^_^*)10&".
         Dim FAS As String = "(*^_^*)" & Find & "&"
@@ -501,7 +500,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         ' IndexOf takes the first occurrence, so a field value that contains marker text shifts
         ' every later field. If the closing marker is absent the length goes negative and
         ' Substring throws; callers wrapped in Try then use their default.
-        pass = temp.Substring(temp.IndexOf(FAS) + FAS.Length, temp.IndexOf(TAS) - temp.IndexOf(FAS) - FAS.Length)
+        pass = importedText.Substring(importedText.IndexOf(FAS) + FAS.Length, importedText.IndexOf(TAS) - importedText.IndexOf(FAS) - FAS.Length)
         Return pass
     End Function
 
@@ -510,42 +509,42 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
         Dim open As New OpenFileDialog
         Dim configStr As String
-        Dim Replace_Plase_re_Str As String = ""
-        Dim Replace_Plase_re_ImageSize As String
-        Dim Replace_Plase_re_check1 As String
-        Dim Replace_Plase_re_check2 As String
-        Dim Replace_Plase_re_check3 As String
-        Dim Replace_Plase_re_afterCopy As String
-        Dim Replace_Plase_re_DropCheck As String
-        Dim Replace_Plase_re_copyDialogue As String
-        Dim Replace_Plase_re_disColor As String
-        Dim Replace_Plase_re_disS As String
-        Dim Replace_Plase_re_disFC As String
-        Dim Replace_Plase_re_creditBRCheck As String
-        Dim Replace_Plase_re_noImage As String
-        Dim Replace_Plase_re_noImage_URL As String
-        Dim Replace_Plase_re_noImage_width As String
-        Dim Replace_Plase_re_noImage_height As String
-        Dim Replace_Plase_re_SearchPage As String
-        Dim Replace_Plase_re_sizeForm5 As Size
-        Dim Replace_Plase_re_sizeForm4 As Size
-        Dim Replace_Plase_re_SearchBrowser As String
-        Dim Replace_Plase_re_miniCheck As String
-        Dim Replace_Plase_re_URLType As Byte
-        Dim Replace_Plase_re_afterTag As String
-        Dim Replace_Plase_re_loadSize As Byte
-        Dim Replace_Plase_re_sizeForm1 As Size
-        Dim Replace_Plase_re_YenPercent As Byte
-        Dim Replace_Plase_re_stock As Byte
-        Dim Replace_Plase_re_SearchBrowserPath As String
-        Dim Replace_Plase_re_Browser As String
-        Dim Replace_Plase_re_BrowserPath As String
-        Dim Replace_Plase_re_Format As Boolean
-        Dim Replace_Plase_re_alwaysDrop As Boolean
-        Dim Replace_Plase_re_awsAccesskey As String
-        Dim Replace_Plase_re_awsSecretkey As String
-        Dim Replace_Plase_re_imageConfig As Boolean
-        Dim Replace_Plase_re_imageEnd As String
+        Dim importedTemplatePath As String = ""
+        Dim importedImageSize As String
+        Dim importedCheck1 As String
+        Dim importedCheck2 As String
+        Dim importedCheck3 As String
+        Dim importedAfterCopy As String
+        Dim importedDropCheck As String
+        Dim importedCopyDialogue As String
+        Dim importedDisColor As String
+        Dim importedDisS As String
+        Dim importedDisFC As String
+        Dim importedCreditBRCheck As String
+        Dim importedNoImage As String
+        Dim importedNoImage_URL As String
+        Dim importedNoImage_width As String
+        Dim importedNoImage_height As String
+        Dim importedSearchPage As String
+        Dim importedSizeForm5 As Size
+        Dim importedSizeForm4 As Size
+        Dim importedSearchBrowser As String
+        Dim importedMiniCheck As String
+        Dim importedURLType As Byte
+        Dim importedAfterTag As String
+        Dim importedLoadSize As Byte
+        Dim importedSizeForm1 As Size
+        Dim importedYenPercent As Byte
+        Dim importedStock As Byte
+        Dim importedSearchBrowserPath As String
+        Dim importedBrowser As String
+        Dim importedBrowserPath As String
+        Dim importedFormat As Boolean
+        Dim importedAlwaysDrop As Boolean
+        Dim importedAwsAccesskey As String
+        Dim importedAwsSecretkey As String
+        Dim importedImageConfig As Boolean
+        Dim importedImageEnd As String
 
         '指定先のオープンファイルダイアログ
         open.InitialDirectory = System.IO.Path.GetDirectoryName( _
@@ -559,20 +558,20 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         If open.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'ファイルの読み込み
             Dim sr As New System.IO.StreamReader(open.FileName)
-            ' The whole file is kept in temp because Replace_Plase_re searches it; it is cleared
-            ' only after a successful import.
-            temp = sr.ReadToEnd()
+            ' The whole file is kept in importedText because ImportedField searches it; it is
+            ' cleared only after a successful import.
+            importedText = sr.ReadToEnd()
             sr.Close()
 
             ' Only a file without the marker is rejected. An empty associate ID still passes,
             ' because the search string begins two characters into "(*^_^*)0".
-            If temp.IndexOf("^_^*)0") < 1 Then
+            If importedText.IndexOf("^_^*)0") < 1 Then
                 MessageBox.Show("そのファイルからは設定情報が読み込めませんでした", "インポート失敗")
                 Exit Sub
             End If
 
             '' アソシエイトID を入力
-            configStr = temp.Substring(0, temp.IndexOf("(*^_^*)0"))
+            configStr = importedText.Substring(0, importedText.IndexOf("(*^_^*)0"))
             ' Imported values go straight into My.Settings and the main window, so pressing Cancel
             ' afterwards does not undo them. Pressing OK instead rewrites every setting from this
             ' dialog's controls.
@@ -581,21 +580,21 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             MainForm.TextBox2.Text = configStr
 
             '' ファイルパスを入力
-            Replace_Plase_re_Str = Replace_Plase_re("0")
-            My.Settings.templatePath = Replace_Plase_re_Str
-            MainForm._templatePath = Replace_Plase_re_Str
+            importedTemplatePath = ImportedField("0")
+            My.Settings.templatePath = importedTemplatePath
+            MainForm._templatePath = importedTemplatePath
             ' Keeps the last backslash and what follows, e.g. "C:\t\a.txt" shows "...\a.txt". A
             ' path with no backslash is shown whole.
-            MainForm.TextBox27.Text = "..." & Replace_Plase_re_Str.Remove(0, Math.Max(Replace_Plase_re_Str.LastIndexOf("\"), 0))
+            MainForm.TextBox27.Text = "..." & importedTemplatePath.Remove(0, Math.Max(importedTemplatePath.LastIndexOf("\"), 0))
 
             'イメージの選択
-            Replace_Plase_re_ImageSize = Replace_Plase_re("1")
+            importedImageSize = ImportedField("1")
             ' Only "0" to "3" select a radio button; other numbers are stored but leave the main
             ' window's choice as it was. This field has no Try, so non-numeric text makes CByte
             ' throw.
-            My.Settings.imageSize = CByte(Replace_Plase_re_ImageSize)
+            My.Settings.imageSize = CByte(importedImageSize)
 
-            Select Case Replace_Plase_re_ImageSize
+            Select Case importedImageSize
                 Case "1"
                     MainForm.RadioButton1.Checked = True
                 Case "2"
@@ -608,12 +607,12 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
 
             '' check1 を入力
-            Replace_Plase_re_check1 = Replace_Plase_re("2")
+            importedCheck1 = ImportedField("2")
 
 
             ' check1 and the drop flag are true only for "1" or "True". The other flags are false
             ' only for "0" or "False", so unexpected text such as an empty field turns those on.
-            If Replace_Plase_re_check1 = "1" Or Replace_Plase_re_check1 = "True" Then
+            If importedCheck1 = "1" Or importedCheck1 = "True" Then
                 CheckBox1.Checked = True
             Else
                 CheckBox1.Checked = False
@@ -621,9 +620,9 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.check1 = CheckBox1.Checked
 
             '' check2 を入力
-            Replace_Plase_re_check2 = Replace_Plase_re("3")
+            importedCheck2 = ImportedField("3")
 
-            If Replace_Plase_re_check2 = "0" Or Replace_Plase_re_check2 = "False" Then
+            If importedCheck2 = "0" Or importedCheck2 = "False" Then
                 CheckBox2.Checked = False
             Else
                 CheckBox2.Checked = True
@@ -631,9 +630,9 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.check2 = CheckBox2.Checked
 
             '' check3 を入力
-            Replace_Plase_re_check3 = Replace_Plase_re("4")
+            importedCheck3 = ImportedField("4")
 
-            If Replace_Plase_re_check3 = "0" Or Replace_Plase_re_check3 = "False" Then
+            If importedCheck3 = "0" Or importedCheck3 = "False" Then
                 CheckBox3.Checked = False
             Else
                 CheckBox3.Checked = True
@@ -641,9 +640,9 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.check3 = CheckBox3.Checked
 
             '' afterCopy を入力
-            Replace_Plase_re_afterCopy = Replace_Plase_re("5")
+            importedAfterCopy = ImportedField("5")
 
-            If Replace_Plase_re_afterCopy = "0" Or Replace_Plase_re_afterCopy = "False" Then
+            If importedAfterCopy = "0" Or importedAfterCopy = "False" Then
                 CheckBox4.Checked = False
             Else
                 CheckBox4.Checked = True
@@ -651,10 +650,10 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.afterCopy = CheckBox4.Checked
 
             '' DropCheck を入力
-            Replace_Plase_re_DropCheck = Replace_Plase_re("6")
+            importedDropCheck = ImportedField("6")
             Dim dc As Boolean
 
-            If Replace_Plase_re_DropCheck = "1" Or Replace_Plase_re_DropCheck = "True" Then
+            If importedDropCheck = "1" Or importedDropCheck = "True" Then
                 dc = True
             Else
                 dc = False
@@ -669,8 +668,8 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             End If
 
             '' copyDialogue を入力
-            Replace_Plase_re_copyDialogue = Replace_Plase_re("7")
-            If Replace_Plase_re_copyDialogue = "0" Or Replace_Plase_re_copyDialogue = "False" Then
+            importedCopyDialogue = ImportedField("7")
+            If importedCopyDialogue = "0" Or importedCopyDialogue = "False" Then
                 CheckBox5.Checked = False
             Else
                 CheckBox5.Checked = True
@@ -678,13 +677,13 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.copyDialogue = CheckBox5.Checked
 
             '' disColor を入力
-            Replace_Plase_re_disColor = Replace_Plase_re("8")
-            My.Settings.disColor = Replace_Plase_re_disColor
-            ComboBox1.Text = Replace_Plase_re_disColor
+            importedDisColor = ImportedField("8")
+            My.Settings.disColor = importedDisColor
+            ComboBox1.Text = importedDisColor
 
             '' disS を入力
-            Replace_Plase_re_disS = Replace_Plase_re("9")
-            If Replace_Plase_re_disS = "0" Or Replace_Plase_re_disS = "False" Then
+            importedDisS = ImportedField("9")
+            If importedDisS = "0" Or importedDisS = "False" Then
                 CheckBox6.Checked = False
             Else
                 CheckBox6.Checked = True
@@ -692,8 +691,8 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.disS = CheckBox6.Checked
 
             '' disFC を入力
-            Replace_Plase_re_disFC = Replace_Plase_re("10")
-            If Replace_Plase_re_disFC = "0" Or Replace_Plase_re_disFC = "False" Then
+            importedDisFC = ImportedField("10")
+            If importedDisFC = "0" Or importedDisFC = "False" Then
                 CheckBox7.Checked = False
             Else
                 CheckBox7.Checked = True
@@ -701,8 +700,8 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.disFC = CheckBox7.Checked
 
             '' creditBRCheck を入力
-            Replace_Plase_re_creditBRCheck = Replace_Plase_re("11")
-            If Replace_Plase_re_creditBRCheck = "0" Or Replace_Plase_re_creditBRCheck = "False" Then
+            importedCreditBRCheck = ImportedField("11")
+            If importedCreditBRCheck = "0" Or importedCreditBRCheck = "False" Then
                 CheckBox8.Checked = False
             Else
                 CheckBox8.Checked = True
@@ -710,8 +709,8 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.creditBRCheck = CheckBox8.Checked
 
             '' noImage を入力
-            Replace_Plase_re_noImage = Replace_Plase_re("12")
-            If Replace_Plase_re_noImage = "0" Or Replace_Plase_re_noImage = "False" Then
+            importedNoImage = ImportedField("12")
+            If importedNoImage = "0" Or importedNoImage = "False" Then
                 CheckBox9.Checked = False
             Else
                 CheckBox9.Checked = True
@@ -719,63 +718,63 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
             My.Settings.noImage = CheckBox9.Checked
 
             '' noImage_URL を入力
-            Replace_Plase_re_noImage_URL = Replace_Plase_re("13")
-            My.Settings.noImage_URL = Replace_Plase_re_noImage_URL
-            ComboBox2.Text = Replace_Plase_re_noImage_URL
+            importedNoImage_URL = ImportedField("13")
+            My.Settings.noImage_URL = importedNoImage_URL
+            ComboBox2.Text = importedNoImage_URL
 
             '' noImage_width を入力
-            Replace_Plase_re_noImage_width = Replace_Plase_re("14")
+            importedNoImage_width = ImportedField("14")
             ' Written after ComboBox2.Text because picking a listed file name fires
             ' ComboBox2_SelectedValueChanged, which overwrites both boxes with its preset size.
             ' The file's numbers must land last.
-            TextBox18.Text = Replace_Plase_re_noImage_width
-            My.Settings.noImage_width = CShort(Replace_Plase_re_noImage_width)
+            TextBox18.Text = importedNoImage_width
+            My.Settings.noImage_width = CShort(importedNoImage_width)
 
             '' noImage_height を入力
-            Replace_Plase_re_noImage_height = Replace_Plase_re("15")
-            TextBox19.Text = Replace_Plase_re_noImage_height
-            My.Settings.noImage_height = CShort(Replace_Plase_re_noImage_height)
+            importedNoImage_height = ImportedField("15")
+            TextBox19.Text = importedNoImage_height
+            My.Settings.noImage_height = CShort(importedNoImage_height)
 
             '' SearchPage を入力
-            Replace_Plase_re_SearchPage = Replace_Plase_re("16")
-            My.Settings.SearchPage = Replace_Plase_re_SearchPage
+            importedSearchPage = ImportedField("16")
+            My.Settings.SearchPage = importedSearchPage
 
             '' sizeForm5 を入力
             Try
                 ' From here most fields are wrapped in Try. A missing marker, or text that CInt,
                 ' CByte or CBool cannot read, falls back to the value in Catch instead of ending
                 ' the import.
-                Replace_Plase_re_sizeForm5 = New Size(CInt(Replace_Plase_re("17")), CInt(Replace_Plase_re("18")))
+                importedSizeForm5 = New Size(CInt(ImportedField("17")), CInt(ImportedField("18")))
             Catch ex As Exception
-                Replace_Plase_re_sizeForm5 = New Size(100, 100)
+                importedSizeForm5 = New Size(100, 100)
             End Try
-            My.Settings.sizeForm5 = Replace_Plase_re_sizeForm5
+            My.Settings.sizeForm5 = importedSizeForm5
 
             '' sizeForm4 を入力
             Try
-                Replace_Plase_re_sizeForm4 = New Size(CInt(Replace_Plase_re("19")), CInt(Replace_Plase_re("20")))
+                importedSizeForm4 = New Size(CInt(ImportedField("19")), CInt(ImportedField("20")))
             Catch ex As Exception
-                Replace_Plase_re_sizeForm4 = New Size(532, 439)
+                importedSizeForm4 = New Size(532, 439)
             End Try
-            My.Settings.sizeForm4 = Replace_Plase_re_sizeForm4
+            My.Settings.sizeForm4 = importedSizeForm4
 
             '' SearchBrowser を入力
-            Replace_Plase_re_SearchBrowser = Replace_Plase_re("21")
-            My.Settings.SearchBrowser = Replace_Plase_re_SearchBrowser
+            importedSearchBrowser = ImportedField("21")
+            My.Settings.SearchBrowser = importedSearchBrowser
 
             ' "am" and "user" map to their own entries; any other stored value shows the standard
             ' browser, while My.Settings keeps the file's value until OK saves what the combo shows.
-            If Replace_Plase_re_SearchBrowser = "am" Then
+            If importedSearchBrowser = "am" Then
                 ComboBox4.Text = "アマザー用ブラウザ"
-            ElseIf Replace_Plase_re_SearchBrowser = "user" Then
+            ElseIf importedSearchBrowser = "user" Then
                 ComboBox4.Text = "指定するブラウザ"
             Else
                 ComboBox4.Text = "標準のブラウザ"
             End If
 
             '' miniCheck を入力
-            Replace_Plase_re_miniCheck = Replace_Plase_re("22")
-            If Replace_Plase_re_miniCheck = "0" Or Replace_Plase_re_miniCheck = "False" Then
+            importedMiniCheck = ImportedField("22")
+            If importedMiniCheck = "0" Or importedMiniCheck = "False" Then
                 CheckBox10.Checked = False
             Else
                 CheckBox10.Checked = True
@@ -784,13 +783,13 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             '' URLType を入力
             Try
-                Replace_Plase_re_URLType = CByte(Replace_Plase_re("23"))
+                importedURLType = CByte(ImportedField("23"))
             Catch ex As Exception
-                Replace_Plase_re_URLType = 0
+                importedURLType = 0
             End Try
 
-            My.Settings.URLType = Replace_Plase_re_URLType
-            If Replace_Plase_re_URLType = 1 Then
+            My.Settings.URLType = importedURLType
+            If importedURLType = 1 Then
                 ComboBox5.Text = "Amazonが生成するURL"
             Else
                 ComboBox5.Text = "シンプルなURL"
@@ -798,13 +797,13 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             '' afterTag を入力
             Try
-                Replace_Plase_re_afterTag = Replace_Plase_re("24")
+                importedAfterTag = ImportedField("24")
 
             Catch ex As Exception
-                Replace_Plase_re_afterTag = "False"
+                importedAfterTag = "False"
             End Try
 
-            If Replace_Plase_re_afterTag = "0" Or Replace_Plase_re_afterTag = "False" Then
+            If importedAfterTag = "0" Or importedAfterTag = "False" Then
                 CheckBox11.Checked = False
             Else
                 CheckBox11.Checked = True
@@ -813,16 +812,16 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             '' loadSize を入力
             Try
-                Replace_Plase_re_loadSize = CByte(Replace_Plase_re("25"))
+                importedLoadSize = CByte(ImportedField("25"))
             Catch ex As Exception
-                Replace_Plase_re_loadSize = 0
+                importedLoadSize = 0
             End Try
 
-            My.Settings.loadSize = Replace_Plase_re_loadSize
+            My.Settings.loadSize = importedLoadSize
 
-            If Replace_Plase_re_loadSize = 1 Then
+            If importedLoadSize = 1 Then
                 ComboBox9.Text = "指定する"
-            ElseIf Replace_Plase_re_loadSize = 2 Then
+            ElseIf importedLoadSize = 2 Then
                 ComboBox9.Text = "最小化"
             Else
                 ComboBox9.Text = "指定しない"
@@ -830,23 +829,23 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             '' sizeForm1 を入力
             Try
-                Replace_Plase_re_sizeForm1 = New Size(CInt(Replace_Plase_re("26")), CInt(Replace_Plase_re("27")))
+                importedSizeForm1 = New Size(CInt(ImportedField("26")), CInt(ImportedField("27")))
             Catch ex As Exception
-                Replace_Plase_re_sizeForm1 = New Size(585, 555)
+                importedSizeForm1 = New Size(585, 555)
             End Try
-            My.Settings.sizeForm1 = Replace_Plase_re_sizeForm1
-            TextBox4.Text = Replace_Plase_re_sizeForm1.Width
-            TextBox5.Text = Replace_Plase_re_sizeForm1.Height
+            My.Settings.sizeForm1 = importedSizeForm1
+            TextBox4.Text = importedSizeForm1.Width
+            TextBox5.Text = importedSizeForm1.Height
 
             '' YenPercent を入力
             Try
-                Replace_Plase_re_YenPercent = CByte(Replace_Plase_re("28"))
+                importedYenPercent = CByte(ImportedField("28"))
             Catch ex As Exception
-                Replace_Plase_re_YenPercent = 1
+                importedYenPercent = 1
             End Try
 
-            My.Settings.YenPercent = Replace_Plase_re_YenPercent
-            If Replace_Plase_re_YenPercent = 1 Then
+            My.Settings.YenPercent = importedYenPercent
+            If importedYenPercent = 1 Then
                 ComboBox6.Text = "単位を付ける"
             Else
                 ComboBox6.Text = "単位を付けない"
@@ -855,14 +854,14 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             '' stock を入力
             Try
-                Replace_Plase_re_stock = CByte(Replace_Plase_re("29"))
+                importedStock = CByte(ImportedField("29"))
             Catch ex As Exception
-                Replace_Plase_re_stock = 0
+                importedStock = 0
             End Try
 
-            My.Settings.stock = Replace_Plase_re_stock
+            My.Settings.stock = importedStock
 
-            If Replace_Plase_re_stock = 1 Then
+            If importedStock = 1 Then
                 ComboBox7.Text = "在庫状況"
             Else
                 ComboBox7.Text = "発送可能時期（従来の表記）"
@@ -870,23 +869,23 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             '' SearchBrowserPath を入力
             Try
-                Replace_Plase_re_SearchBrowserPath = Replace_Plase_re("30")
+                importedSearchBrowserPath = ImportedField("30")
             Catch ex As Exception
-                Replace_Plase_re_SearchBrowserPath = "C:\Program Files\Internet Explorer\IEXPLORE.EXE"
+                importedSearchBrowserPath = "C:\Program Files\Internet Explorer\IEXPLORE.EXE"
             End Try
-            My.Settings.SearchBrowserPath = Replace_Plase_re_SearchBrowserPath
-            TextBox2.Text = Replace_Plase_re_SearchBrowserPath
+            My.Settings.SearchBrowserPath = importedSearchBrowserPath
+            TextBox2.Text = importedSearchBrowserPath
 
             '' Browser を入力
             Try
-                Replace_Plase_re_Browser = Replace_Plase_re("31")
+                importedBrowser = ImportedField("31")
             Catch ex As Exception
-                Replace_Plase_re_Browser = "default"
+                importedBrowser = "default"
             End Try
 
-            My.Settings.Browser = Replace_Plase_re_Browser
+            My.Settings.Browser = importedBrowser
 
-            If Replace_Plase_re_Browser = "user" Then
+            If importedBrowser = "user" Then
                 ComboBox8.Text = "指定するブラウザ"
             Else
                 ComboBox8.Text = "標準のブラウザ"
@@ -894,71 +893,71 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
 
             '' BrowserPath を入力
             Try
-                Replace_Plase_re_BrowserPath = Replace_Plase_re("32")
+                importedBrowserPath = ImportedField("32")
             Catch ex As Exception
-                Replace_Plase_re_BrowserPath = "C:\Program Files\Internet Explorer\IEXPLORE.EXE"
+                importedBrowserPath = "C:\Program Files\Internet Explorer\IEXPLORE.EXE"
             End Try
-            My.Settings.BrowserPath = Replace_Plase_re_BrowserPath
-            TextBox3.Text = Replace_Plase_re_BrowserPath
+            My.Settings.BrowserPath = importedBrowserPath
+            TextBox3.Text = importedBrowserPath
 
             'Format を入力
             Try
-                Replace_Plase_re_Format = CBool(Replace_Plase_re("33"))
+                importedFormat = CBool(ImportedField("33"))
             Catch ex As Exception
-                Replace_Plase_re_Format = False
+                importedFormat = False
             End Try
-            CheckBox12.Checked = Replace_Plase_re_Format
-            My.Settings.Format = Replace_Plase_re_Format
+            CheckBox12.Checked = importedFormat
+            My.Settings.Format = importedFormat
 
             'alwaysDrop を入力
             Try
-                Replace_Plase_re_alwaysDrop = CBool(Replace_Plase_re("34"))
+                importedAlwaysDrop = CBool(ImportedField("34"))
             Catch ex As Exception
-                Replace_Plase_re_alwaysDrop = False
+                importedAlwaysDrop = False
             End Try
-            CheckBox13.Checked = Replace_Plase_re_alwaysDrop
-            My.Settings.alwaysDrop = Replace_Plase_re_alwaysDrop
+            CheckBox13.Checked = importedAlwaysDrop
+            My.Settings.alwaysDrop = importedAlwaysDrop
 
             'awsAccesskey を入力
             Try
-                Replace_Plase_re_awsAccesskey = Replace_Plase_re("35")
+                importedAwsAccesskey = ImportedField("35")
             Catch ex As Exception
-                Replace_Plase_re_awsAccesskey = "[default]"
+                importedAwsAccesskey = "[default]"
             End Try
-            My.Settings.awsAccesskey = Replace_Plase_re_awsAccesskey
-            TextBox6.Text = Replace_Plase_re_awsAccesskey
+            My.Settings.awsAccesskey = importedAwsAccesskey
+            TextBox6.Text = importedAwsAccesskey
 
             'awsSecretkey を入力
             Try
-                Replace_Plase_re_awsSecretkey = Replace_Plase_re("36")
+                importedAwsSecretkey = ImportedField("36")
             Catch ex As Exception
-                Replace_Plase_re_awsSecretkey = "[default]"
+                importedAwsSecretkey = "[default]"
             End Try
-            My.Settings.awsSecretkey = Replace_Plase_re_awsSecretkey
-            TextBox7.Text = Replace_Plase_re_awsSecretkey
+            My.Settings.awsSecretkey = importedAwsSecretkey
+            TextBox7.Text = importedAwsSecretkey
 
             'imageConfig を入力
             Try
-                Replace_Plase_re_imageConfig = CBool(Replace_Plase_re("37"))
+                importedImageConfig = CBool(ImportedField("37"))
             Catch ex As Exception
-                Replace_Plase_re_imageConfig = False
+                importedImageConfig = False
             End Try
-            CheckBox14.Checked = Replace_Plase_re_imageConfig
-            My.Settings.imageConfig = Replace_Plase_re_imageConfig
+            CheckBox14.Checked = importedImageConfig
+            My.Settings.imageConfig = importedImageConfig
 
             'imageEnd を入力
             Try
-                Replace_Plase_re_imageEnd = Replace_Plase_re("38")
+                importedImageEnd = ImportedField("38")
             Catch ex As Exception
-                Replace_Plase_re_imageEnd = "_SL200_.jpg"
+                importedImageEnd = "_SL200_.jpg"
             End Try
-            My.Settings.imageEnd = Replace_Plase_re_imageEnd
-            TextBox8.Text = Replace_Plase_re_imageEnd
+            My.Settings.imageEnd = importedImageEnd
+            TextBox8.Text = importedImageEnd
 
             MainForm.LoadSettings()
 
             'テンポラリ初期化
-            temp = ""
+            importedText = ""
             MessageBox.Show("設定を読み込んで適用しました", "インポート完了")
 
         End If
@@ -1031,7 +1030,7 @@ System.Reflection.Assembly.GetExecutingAssembly.Location)
         Me.Close()
     End Sub
 
-    Private Sub FormSub_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub SettingsForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Restores the flag cleared in Load, and runs on OK, Cancel and the title-bar close alike.
         DropForm.TopMost = True
     End Sub
