@@ -13,7 +13,6 @@ Public Class DropForm
     ''' </summary>
     Private Sub DropForm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If (e.Button = Windows.Forms.MouseButtons.Left) Then
-            Dim er As System.Drawing.Rectangle = Screen.PrimaryScreen.Bounds
             Left += e.X - dragStartX
             Top += e.Y - dragStartY
         End If
@@ -48,7 +47,7 @@ Public Class DropForm
 
         ' Enter: a URL is first passed through MainForm.ExtractAsinFromUrl, and a result that is not 10 or 13
         ' characters long returns without the warning below.
-        If e.KeyValue = 13 Then '↵ Enterが押された時の処理
+        If e.KeyValue = Keys.Enter Then '↵ Enterが押された時の処理
             e.Handled = True
             Dim fn As String = ""
 
@@ -93,7 +92,7 @@ Public Class DropForm
             MainForm.Activate()
         End If
 
-        If e.KeyValue = 116 Then   ' F5が押された時
+        If e.KeyValue = Keys.F5 Then   ' F5が押された時
             MainForm.DropCheckToolStripMenuItem.Checked = False  'ドロップチェック機能を無効にする
             My.Settings.DropCheck = False
             Me.Close()

@@ -96,11 +96,9 @@ Public Class SelectTemplateForm
                     Dim sw As New System.IO.StreamWriter(fs)
                     sw.BaseStream.Seek(0, System.IO.SeekOrigin.End)
 
-                    Dim str1 As String = s1
-                    Dim str2 As String = s2
-                    sw.WriteLine(str1)
+                    sw.WriteLine(s1)
                     sw.WriteLine(st)
-                    sw.WriteLine(str2)
+                    sw.WriteLine(s2)
                     sw.Flush()
                     sw.Close()
 
