@@ -107,13 +107,13 @@ Namespace AmazonProductAdvtApi
             ' 4行目： 整理したクエリーストリング
             Dim stringToSign As String
 
-            Dim builder2 As New StringBuilder()
+            Dim stringToSignBuilder As New StringBuilder()
 
             ' Parts are joined with a bare LF, not CRLF. The server rebuilds this exact text, so
             ' any change in separator, host, path or query order breaks the signature.
-            builder2.Append(HttpMethod).Append(vbLf).Append(Me.m_requestDestinationServer).Append(vbLf).Append(ServicePath).Append(vbLf).Append(canonicalizedQueryString)
+            stringToSignBuilder.Append(HttpMethod).Append(vbLf).Append(Me.m_requestDestinationServer).Append(vbLf).Append(ServicePath).Append(vbLf).Append(canonicalizedQueryString)
 
-            stringToSign = builder2.ToString()
+            stringToSign = stringToSignBuilder.ToString()
 
             ' 文字列を符号化する
             Dim bytesToSign As Byte() = Encoding.UTF8.GetBytes(stringToSign)
@@ -125,13 +125,13 @@ Namespace AmazonProductAdvtApi
             Dim base64 As String = Convert.ToBase64String(hashBytes)
 
             ' 署名付きのURIを作成する
-            Dim builder3 As New StringBuilder()
+            Dim urlBuilder As New StringBuilder()
             ' Base64 output can contain '+', '/' and '=', so the signature is percent-encoded. It
             ' is appended last because it is not part of the signed query.
-            builder3.Append("http://").Append(Me.m_requestDestinationServer).Append(ServicePath).Append("?").Append(canonicalizedQueryString).Append("&Signature=").Append(Me.PercentEncodeRfc3986(base64))
+            urlBuilder.Append("http://").Append(Me.m_requestDestinationServer).Append(ServicePath).Append("?").Append(canonicalizedQueryString).Append("&Signature=").Append(Me.PercentEncodeRfc3986(base64))
 
 
-            Return builder3.ToString()
+            Return urlBuilder.ToString()
         End Function
 
         ''' <summary>
@@ -144,11 +144,8 @@ Namespace AmazonProductAdvtApi
             ' The parsed parameters then go through the same sorting and signing as the dictionary
             ' overload.
             Dim dictionary As IDictionary(Of String, String) = Me.GetParametersAsDictionary(queryString)
-            Dim url As String
 
-            url = Me.BuildSignedUrl(dictionary)
-
-            Return url
+            Return Me.BuildSignedUrl(dictionary)
 
         End Function
 
@@ -157,12 +154,7 @@ Namespace AmazonProductAdvtApi
         ''' </summary>
         Private Function GetTimestamp() As String
 
-            Dim now As DateTime = DateTime.UtcNow
-
-            Dim timestamp As String
-            timestamp = now.ToString("yyyy-MM-ddTHH:mm:ssZ")
-
-            Return timestamp
+            Return DateTime.UtcNow.ToString("yyyy-MM-ddTHH:mm:ssZ")
 
         End Function
 
@@ -230,7 +222,7 @@ Namespace AmazonProductAdvtApi
 
                 ' This splits at the first '=' only and decodes afterwards, so 'a=b%3Dc=d' gives
                 ' key 'a' and value 'b=c=d'.
-                Dim tokens As String() = pair.Split(New [Char]() {"="c}, 2)
+                Dim tokens As String() = pair.Split(New Char() {"="c}, 2)
                 For index As Integer = 0 To tokens.Length - 1
                     tokens(index) = HttpUtility.UrlDecode(tokens(index), Encoding.UTF8)
                 Next index
@@ -243,13 +235,11 @@ Namespace AmazonProductAdvtApi
                             ' name overwrites an earlier one.
                             map.Item(tokens(0)) = ""
                         End If
-                        Exit Select
                     Case 2
                         ' A pair like '=x' has an empty name and is dropped.
                         If Not String.IsNullOrEmpty(tokens(0)) Then
                             map.Item(tokens(0)) = tokens(1)
                         End If
-                        Exit Select
                 End Select
             Next pair
 
