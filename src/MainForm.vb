@@ -55,11 +55,6 @@ Public Class MainForm
     ''' </summary>
     Friend _imageSize As Byte      '画像サイズ
 
-    Public Sub New()
-        InitializeComponent()
-        AddHandler AllSeleAToolStripMenuItem.Click, AddressOf AllSeleAToolStripMenuItem_Click
-    End Sub
-
     ''' <summary>
     ''' Pulls a ten-character code out of a product, image or partner URL. Markers are tested in a
     ''' fixed order, and the ten characters after the first match are taken; if fewer than ten
@@ -720,7 +715,7 @@ Public Class MainForm
         RichTextBox1.Paste()
     End Sub
 
-    Private Sub AllSeleAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AllSeleAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllSeleAToolStripMenuItem.Click
         RichTextBox1.SelectAll()
     End Sub
 
